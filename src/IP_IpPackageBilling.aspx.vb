@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports Cylaza.Sysatro.CAS.Domain
+Imports Cylaza.Mediware.CAS.Domain
 Imports System.Web.Services
 
 Partial Public Class IP_IpPackageBilling

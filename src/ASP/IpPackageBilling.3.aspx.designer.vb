@@ -9,41 +9,6 @@ Namespace ASP
 Partial Public Class ip_ippackagebilling_aspx
     Inherits Global.IP_IpPackageBilling
 
-    '''<summary>
-    '''txtBillDiscount control.
-    '''</summary>
-    Protected WithEvents txtBillDiscount As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtBillNet control.
-    '''</summary>
-    Protected WithEvents txtBillNet As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''BillTotBill control.
-    '''</summary>
-    Protected WithEvents BillTotBill As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''BillMainBill control.
-    '''</summary>
-    Protected WithEvents BillMainBill As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''txtPhbFrom control.
-    '''</summary>
-    Protected WithEvents txtPhbFrom As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtPhbTo control.
-    '''</summary>
-    Protected WithEvents txtPhbTo As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''divPhbInfo control.
-    '''</summary>
-    Protected WithEvents divPhbInfo As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
     <DebuggerNonUserCode()>
     Private Function __BuildControltxtBillDiscount() As HtmlInputText
         Dim ctrl As HtmlInputText = New HtmlInputText()

@@ -7,69 +7,6 @@ Namespace ASP
 Partial Public Class ip_ippackagebilling_aspx
     Inherits Global.IP_IpPackageBilling
 
-    '''<summary>
-    '''rptPhbDetl control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents rptPhbDetl As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''BillsDataPhb control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents BillsDataPhb As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''txtPhbGross control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtPhbGross As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtPhbDiscount control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtPhbDiscount As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''txtPhbNet control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents txtPhbNet As Global.System.Web.UI.HtmlControls.HtmlInputText
-
-    '''<summary>
-    '''BillTotPhb control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents BillTotPhb As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''BillMainPhb control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents BillMainPhb As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control242() As DataBoundLiteralControl
         Dim literal As DataBoundLiteralControl = New DataBoundLiteralControl(2, 1)

@@ -52,7 +52,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Dim __parser As New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
 
-        __parser.Attributes.SetAttribute("style", "text-align: right; width: 10%")
+        __parser.Attributes.Add("style", "text-align: right; width: 10%")
 
         Dim __ctrl1 As Global.System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control73()
 
@@ -77,11 +77,11 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Dim __parser As New Global.System.Web.UI.HtmlControls.HtmlInputCheckBox
 
-        __parser.Attributes.SetAttribute("type", "checkbox")
+        __parser.Attributes.Add("type", "checkbox")
 
         __parser.ID = "chkInclude"
 
-        __parser.Attributes.SetAttribute("class", "chkRom")
+        __parser.Attributes.Add("class", "chkRom")
 
         AddHandler __parser.DataBinding, AddressOf __DataBinding__control75
 
@@ -116,7 +116,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Dim __parser As New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
 
-        __parser.Attributes.SetAttribute("style", "text-align: center")
+        __parser.Attributes.Add("style", "text-align: center")
 
         Dim __ctrl1 As Global.System.Web.UI.HtmlControls.HtmlInputCheckBox
         Dim __parentParser As Global.System.Web.UI.IParserAccessor = __parser
@@ -292,7 +292,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         __parser.ID = "BillsDataRom"
 
-        __parser.Attributes.SetAttribute("style", "overflow-y: hidden;")
+        __parser.Attributes.Add("style", "overflow-y: hidden;")
 
         Dim __ctrl1 As Global.System.Web.UI.WebControls.Repeater
         Dim __parentParser As Global.System.Web.UI.IParserAccessor = __parser
@@ -324,23 +324,23 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Me.txtRomGross = __parser
 
-        __parser.Attributes.SetAttribute("type", "text")
+        __parser.Attributes.Add("type", "text")
 
         __parser.ID = "txtRomGross"
 
-        __parser.Attributes.SetAttribute("placeholder", "")
+        __parser.Attributes.Add("placeholder", "")
 
         __parser.Value = "0"
 
-        __parser.Attributes.SetAttribute("class", "txtreadonly Dtxt deciml")
+        __parser.Attributes.Add("class", "txtreadonly Dtxt deciml")
 
-        __parser.Attributes.SetAttribute("style", "width: 90%; text-align: right; margin-right: 1%")
+        __parser.Attributes.Add("style", "width: 90%; text-align: right; margin-right: 1%")
 
-        __parser.Attributes.SetAttribute("autocomplete", "off")
+        __parser.Attributes.Add("autocomplete", "off")
 
-        __parser.Attributes.SetAttribute("readonly", "readonly")
+        __parser.Attributes.Add("readonly", "readonly")
 
-        __parser.Attributes.SetAttribute("onkeypress", "return false;")
+        __parser.Attributes.Add("onkeypress", "return false;")
 
         __ctrl = __parser
         Return __ctrl
@@ -361,23 +361,23 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Me.txtRomDiscount = __parser
 
-        __parser.Attributes.SetAttribute("type", "text")
+        __parser.Attributes.Add("type", "text")
 
         __parser.ID = "txtRomDiscount"
 
-        __parser.Attributes.SetAttribute("placeholder", "")
+        __parser.Attributes.Add("placeholder", "")
 
         __parser.Value = "0"
 
-        __parser.Attributes.SetAttribute("class", "txtreadonly Dtxt deciml")
+        __parser.Attributes.Add("class", "txtreadonly Dtxt deciml")
 
-        __parser.Attributes.SetAttribute("style", "width: 90%; text-align: right; margin-right: 1%")
+        __parser.Attributes.Add("style", "width: 90%; text-align: right; margin-right: 1%")
 
-        __parser.Attributes.SetAttribute("autocomplete", "off")
+        __parser.Attributes.Add("autocomplete", "off")
 
-        __parser.Attributes.SetAttribute("readonly", "readonly")
+        __parser.Attributes.Add("readonly", "readonly")
 
-        __parser.Attributes.SetAttribute("onkeypress", "return false;")
+        __parser.Attributes.Add("onkeypress", "return false;")
 
         __ctrl = __parser
         Return __ctrl
@@ -398,23 +398,23 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Me.txtRomNet = __parser
 
-        __parser.Attributes.SetAttribute("type", "text")
+        __parser.Attributes.Add("type", "text")
 
         __parser.ID = "txtRomNet"
 
-        __parser.Attributes.SetAttribute("placeholder", "")
+        __parser.Attributes.Add("placeholder", "")
 
         __parser.Value = "0"
 
-        __parser.Attributes.SetAttribute("class", "txtreadonly Dtxt deciml")
+        __parser.Attributes.Add("class", "txtreadonly Dtxt deciml")
 
-        __parser.Attributes.SetAttribute("style", "width: 90%; text-align: right; margin-right: 1%")
+        __parser.Attributes.Add("style", "width: 90%; text-align: right; margin-right: 1%")
 
-        __parser.Attributes.SetAttribute("autocomplete", "off")
+        __parser.Attributes.Add("autocomplete", "off")
 
-        __parser.Attributes.SetAttribute("readonly", "readonly")
+        __parser.Attributes.Add("readonly", "readonly")
 
-        __parser.Attributes.SetAttribute("onkeypress", "return false;")
+        __parser.Attributes.Add("onkeypress", "return false;")
 
         __ctrl = __parser
         Return __ctrl
@@ -437,7 +437,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         __parser.ID = "BillTotRom"
 
-        __parser.Attributes.SetAttribute("class", "totalPosition")
+        __parser.Attributes.Add("class", "totalPosition")
 
         Dim __ctrl1 As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __parentParser As Global.System.Web.UI.IParserAccessor = __parser
@@ -527,15 +527,15 @@ Partial Public Class ip_ippackagebilling_aspx
 
         __parser.Name = "txtSvcFrom"
 
-        __parser.Attributes.SetAttribute("type", "text")
+        __parser.Attributes.Add("type", "text")
 
         __parser.ID = "txtSvcFrom"
 
         __parser.MaxLength = CType(10, Integer)
 
-        __parser.Attributes.SetAttribute("style", "width: 70%;")
+        __parser.Attributes.Add("style", "width: 70%;")
 
-        __parser.Attributes.SetAttribute("onfocus", "javascript:NewCal('txtSvcFrom','ddmmyyyy')")
+        __parser.Attributes.Add("onfocus", "javascript:NewCal('txtSvcFrom','ddmmyyyy')")
 
         __ctrl = __parser
         Return __ctrl
@@ -558,15 +558,15 @@ Partial Public Class ip_ippackagebilling_aspx
 
         __parser.Name = "txtSvcTo"
 
-        __parser.Attributes.SetAttribute("type", "text")
+        __parser.Attributes.Add("type", "text")
 
         __parser.ID = "txtSvcTo"
 
         __parser.MaxLength = CType(10, Integer)
 
-        __parser.Attributes.SetAttribute("style", "width: 70%;")
+        __parser.Attributes.Add("style", "width: 70%;")
 
-        __parser.Attributes.SetAttribute("onfocus", "javascript:NewCal('txtSvcTo','ddmmyyyy')")
+        __parser.Attributes.Add("onfocus", "javascript:NewCal('txtSvcTo','ddmmyyyy')")
 
         __ctrl = __parser
         Return __ctrl
@@ -589,9 +589,9 @@ Partial Public Class ip_ippackagebilling_aspx
 
         __parser.ID = "divSvcInfo"
 
-        __parser.Attributes.SetAttribute("style", "width: 100%; box-sizing: border-box; color: Black;" & vbCrLf & "                                        background-color: rgb(240,240,240); text-align: left;")
+        __parser.Attributes.Add("style", "width: 100%; box-sizing: border-box; color: Black;" & vbCrLf & "                                        background-color: rgb(240,240,240); text-align: left;")
 
-        __parser.Attributes.SetAttribute("class", "LGBorder")
+        __parser.Attributes.Add("class", "LGBorder")
 
         Dim __ctrl1 As Global.System.Web.UI.HtmlControls.HtmlInputText
         Dim __parentParser As Global.System.Web.UI.IParserAccessor = __parser
@@ -631,7 +631,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         __parser.TemplateControl = Me
 
-        __parser.Attributes.SetAttribute("type", "checkbox")
+        __parser.Attributes.Add("type", "checkbox")
 
         __parser.ID = "chkSvcInclude"
 
@@ -654,7 +654,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         __parser.TemplateControl = Me
 
-        __parser.Attributes.SetAttribute("type", "checkbox")
+        __parser.Attributes.Add("type", "checkbox")
 
         __parser.ID = "chkNewSvcInclude"
 
@@ -742,7 +742,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Dim __parser As New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
 
-        __parser.Attributes.SetAttribute("style", "width: 5%;")
+        __parser.Attributes.Add("style", "width: 5%;")
 
         Dim __ctrl1 As Global.System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control84()
 
@@ -804,7 +804,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Dim __parser As New Global.System.Web.UI.HtmlControls.HtmlTableCell("td")
 
-        __parser.Attributes.SetAttribute("style", "width: 10%;")
+        __parser.Attributes.Add("style", "width: 10%;")
 
         Dim __ctrl1 As Global.System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control86()
 
@@ -866,7 +866,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Dim __parser As New Global.System.Web.UI.HtmlControls.HtmlInputHidden
 
-        __parser.Attributes.SetAttribute("type", "hidden")
+        __parser.Attributes.Add("type", "hidden")
 
         __parser.ID = "hidBillslno"
 
@@ -901,7 +901,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Dim __parser As New Global.System.Web.UI.HtmlControls.HtmlInputHidden
 
-        __parser.Attributes.SetAttribute("type", "hidden")
+        __parser.Attributes.Add("type", "hidden")
 
         __parser.ID = "hidItemcode"
 
@@ -936,7 +936,7 @@ Partial Public Class ip_ippackagebilling_aspx
 
         Dim __parser As New Global.System.Web.UI.HtmlControls.HtmlInputHidden
 
-        __parser.Attributes.SetAttribute("type", "hidden")
+        __parser.Attributes.Add("type", "hidden")
 
         __parser.ID = "hidSvcPkcode"
 
