@@ -45,7 +45,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' Appends the message and the exception to the log file named by the LogFile setting.
         ''' </summary>
         Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal userCode As String, ByVal extra As String)
-            Dim path As String = Configuration.ConfigurationManager.AppSettings("LogFile")
+            Dim path As String = System.Configuration.ConfigurationManager.AppSettings("LogFile")
             If String.IsNullOrEmpty(path) Then Exit Sub
             SyncLock GetType(GenFunction)
                 File.AppendAllText(path, Date.Now.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & " " & message & Environment.NewLine & If(ex Is Nothing, "", ex.ToString() & Environment.NewLine))
