@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" MasterPageFile="~/TariffCodingV2/Site.Master" CodeFile="ip_IpPackageBilling.aspx.vb" Inherits="IP_IpPackageBilling" EnableEventValidation="false" %>
+<%@ Page Language="VB" AutoEventWireup="false" MasterPageFile="~/TariffCodingV2/Site.Master" Inherits="IP_IpPackageBilling" EnableEventValidation="false" %>
 
 <asp:Content ID="CphPackage" runat="server" ContentPlaceHolderID="cph_contents" EnableViewState="true">
     <link href="../webresources/css/bootstrap.min.css" rel="stylesheet" />
