@@ -1,0 +1,33 @@
+Imports Cylaza.Mediware.CAS.Core
+Imports Cylaza.Mediware.CAS.Repository
+
+Namespace Cylaza.Mediware.CAS.Domain
+
+    Public Class HospitalBLL
+
+        ''' <summary>
+        ''' The signed-in hospital (an empty Criteria selects it), with its decimal count.
+        ''' </summary>
+        Public Function Retrieve(ByVal objCriteria As Criteria) As List(Of HospitalDto)
+            Dim list As New List(Of HospitalDto)
+            For Each row As DataRow In GetTable("SELECT ho_code, ho_name, ho_decimal FROM hospital WHERE ho_code = @p0", CurrentHospital()).Rows
+                list.Add(New HospitalDto With {.HospitalCode = row("ho_code"), .HospitalName = row("ho_name"), .HospitalDecimal = row("ho_decimal")})
+            Next
+            Return list
+        End Function
+
+    End Class
+
+    ''' <summary>
+    ''' Admission services; the screen only creates it.
+    ''' </summary>
+    Public Class IPAdmissionBLL
+    End Class
+
+    ''' <summary>
+    ''' Outpatient billing services; the screen only creates it.
+    ''' </summary>
+    Public Class OPBillBLL
+    End Class
+
+End Namespace
