@@ -49,6 +49,17 @@ sed -i -e "s#@HOCODE@#$HOCODE#" -e "s#@LOGFILE@#$RUN/error.log#" \
     -e "s#@CONNECTION@#Host=127.0.0.1;Port=5432;Database=$DB_NAME;Username=$DB_USER;Password=$DB_PASS#" "$SITE/web.config"
 : > "$RUN/error.log"
 
+# TariffCodingV2 page: Roslyn's vbc.exe for the stand-in stubs/vbnc (NuGet), and the libraries its
+# markup links under ../webresources/ (npm), copied into the site.
+dotnet restore "$ROOT/stubs/vbnc.proj" -nologo -v q
+npm install --prefix "$RUN/npm" --no-audit --no-fund --loglevel=error jquery@1.11.2 bootstrap@3.4.1 font-awesome@4.7.0 >/dev/null
+NM=$RUN/npm/node_modules WR=$SITE/webresources
+mkdir -p "$WR/js" "$WR/css" "$WR/fonts"
+cp "$NM/jquery/dist/jquery.js" "$WR/js/jquery-1.11.2.js"
+cp "$NM/bootstrap/dist/js/bootstrap.min.js" "$WR/js/"
+cp "$NM/bootstrap/dist/css/bootstrap.min.css" "$NM/font-awesome/css/font-awesome.min.css" "$WR/css/"
+cp "$NM"/bootstrap/dist/fonts/* "$NM"/font-awesome/fonts/* "$WR/fonts/"
+
 # Servers.
 "$ROOT/scripts/stop.sh" >/dev/null 2>&1 || true
 MONO_IOMAP=all MONO_ENV_OPTIONS=--debug PATH="$ROOT/stubs:$PATH" \
