@@ -47,6 +47,21 @@ cp -r "$ROOT/src/TariffCodingV2" "$SITE/"
 cp "$OUT"/*.dll "$OUT"/*.pdb "$SITE/bin/"
 sed -i -e "s#@HOCODE@#$HOCODE#" -e "s#@LOGFILE@#$RUN/error.log#" \
     -e "s#@CONNECTION@#Host=127.0.0.1;Port=5432;Database=$DB_NAME;Username=$DB_USER;Password=$DB_PASS#" "$SITE/web.config"
+# ---- jQuery and jQuery UI for the page's script and dialogs (page resource, issue 3) ----------
+# From the npm registry into $RUN/npm (not committed), then into the site where the page links
+# them: ../js/jquery.min.js, ../jqueryui/jquery-ui.min.js and the theme
+# ../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css with its images/.
+NPM=$RUN/npm/node_modules
+if [ ! -f "$NPM/jquery/dist/jquery.min.js" ] || [ ! -f "$NPM/jquery-ui-dist/jquery-ui.min.js" ]; then
+    mkdir -p "$RUN/npm"
+    npm install --prefix "$RUN/npm" --no-save --no-audit --no-fund --silent jquery@3.8.0 jquery-ui-dist@1.13.3
+fi
+mkdir -p "$SITE/js" "$SITE/jqueryui/css/cupertino"
+cp "$NPM/jquery/dist/jquery.min.js" "$SITE/js/jquery.min.js"
+cp "$NPM/jquery-ui-dist/jquery-ui.min.js" "$SITE/jqueryui/jquery-ui.min.js"
+cp "$NPM/jquery-ui-dist/jquery-ui.min.css" "$SITE/jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css"
+cp -r "$NPM/jquery-ui-dist/images" "$SITE/jqueryui/css/cupertino/"
+# ---- end of the jQuery block -----------------------------------------------------------------
 : > "$RUN/error.log"
 
 # TariffCodingV2 page: Roslyn's vbc.exe for the stand-in stubs/vbnc (NuGet), and the libraries its
