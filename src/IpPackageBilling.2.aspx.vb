@@ -94,9 +94,9 @@ Partial Class IP_IpPackageBilling
 
             Dim bIsPkInclude As Boolean = False
             ' Package matching is on only when the earlier load found nothing already applied
-            ' under this package. Only the exact text "0" counts; any other text, including a zero
-            ' formatted with decimals, leaves it False unless sSplit is "Y".
-            If hidTotAppamount.Value = "0" Then
+            ' under this package: an applied amount of zero, however many decimals it is written
+            ' with. Otherwise it stays False unless sSplit is "Y".
+            If Val(hidTotAppamount.Value) = 0 Then
                 bIsPkInclude = True
             End If
 
@@ -731,6 +731,7 @@ Partial Class IP_IpPackageBilling
 
                     For i = 0 To dt.Rows.Count - 1
                         dr = vstdt.NewRow
+                        iCtr = Val(dt.Rows(i)("Qty"))
                         dr("Slno") = i + 1
                         dr("BillDate") = dt.Rows(i)("Billdate")
                         dr("Billslno") = dt.Rows(i)("Billslno")
@@ -1014,6 +1015,7 @@ Partial Class IP_IpPackageBilling
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
                         dr = Phbdt.NewRow
+                        iCtr = Val(dt.Rows(i)("Qty"))
                         dr("Slno") = iSlno + 1
                         dr("BillDate") = dt.Rows(i)("Billdate")
                         dr("BillNo") = dt.Rows(i)("Billno")
@@ -1045,9 +1047,9 @@ Partial Class IP_IpPackageBilling
                                 sBillDate = dt.Rows(i)("Billdate")
                                 _genFun.ConvertToDate(sBillDate, dBillDate, "dd/MM/yyyy")
 
-                                ' The test is ">= 0", so a package row whose quantity is used up
-                                ' still matches here.
-                                If (rmdt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty >= 0 Then
+                                ' As for bills: with medicines included, a package row needs quantity left.
+                                ' With them excluded, a row whose quantity is already 0 still matches.
+                                If (rmdt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty >= IIf(bIsIncludeMed, 1, 0) Then
 
                                     If (iCtr > iPackQty) Then
 

@@ -54,4 +54,5 @@ INSERT INTO bill_line (ipd_ipno, transtype, billno, billdate, billcnt, itemcode,
                        onadvice, batchno, doctype, itc_slno, itc_docno, phc_name) VALUES
     ('IP1', 'PHB', 'RX1', current_date - 5, 1, 'M01', 'Paracetamol 500', 'Tablet', 6, 0, 2, 12, 0, 12, 'Dr Rao', 'BT1', 'IS', '1', 'D1', 'Main Pharmacy'),
     ('IP1', 'PHB', 'RX2', current_date - 4, 1, 'M01', 'Paracetamol 500', 'Tablet', 6, 0, 2, 12, 0, 12, 'Dr Rao', 'BT1', 'IS', '2', 'D2', 'Main Pharmacy'),
+    ('IP1', 'PHB', 'RX4', current_date - 3, 1, 'M01', 'Paracetamol 500', 'Tablet', 6, 0, 2, 12, 0, 12, 'Dr Rao', 'BT1', 'IS', '4', 'D4', 'Main Pharmacy'),
     ('IP1', 'PHB', 'RX3', current_date - 4, 1, 'M02', 'Ibuprofen 400', 'Tablet', 4, 0, 5, 20, 0, 20, 'Dr Rao', 'BT2', 'IS', '3', 'D3', 'Main Pharmacy');
