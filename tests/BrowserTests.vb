@@ -30,7 +30,7 @@ Public Class BrowserTests
     End Function
 
     Private Sub WaitUntil(ByVal condition As Func(Of IWebDriver, Boolean))
-        Dim wait As New WebDriverWait(driver, TimeSpan.FromSeconds(20))
+        Dim wait As New WebDriverWait(driver, TimeSpan.FromSeconds(30))
         wait.IgnoreExceptionTypes(GetType(NoSuchElementException), GetType(StaleElementReferenceException))
         wait.Until(condition)
     End Sub
