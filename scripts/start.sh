@@ -67,8 +67,8 @@ cp -r "$NPM/jquery-ui-dist/images" "$SITE/jqueryui/css/cupertino/"
 # TariffCodingV2 page: Roslyn's vbc.exe for the stand-in stubs/vbnc (NuGet), and the libraries its
 # markup links under ../webresources/ (npm), copied into the site.
 dotnet restore "$ROOT/stubs/vbnc.proj" -nologo -v q
-npm install --prefix "$RUN/npm" --no-audit --no-fund --loglevel=error jquery@1.11.2 bootstrap@3.4.1 font-awesome@4.7.0 >/dev/null
-NM=$RUN/npm/node_modules WR=$SITE/webresources
+npm install --prefix "$RUN/npm-webresources" --no-audit --no-fund --loglevel=error jquery@1.11.2 bootstrap@3.4.1 font-awesome@4.7.0 >/dev/null
+NM=$RUN/npm-webresources/node_modules WR=$SITE/webresources
 mkdir -p "$WR/js" "$WR/css" "$WR/fonts"
 cp "$NM/jquery/dist/jquery.js" "$WR/js/jquery-1.11.2.js"
 cp "$NM/bootstrap/dist/js/bootstrap.min.js" "$WR/js/"
