@@ -27,7 +27,7 @@ if [ -n "$need" ]; then
 fi
 
 # Build.
-dotnet build "$ROOT/src/App.vbproj" -c Release -nologo -v q -clp:ErrorsOnly ${BUILD_ARGS:-}
+dotnet build "$ROOT/src/App.vbproj" -c Release -nologo -v q -clp:ErrorsOnly
 OUT=$ROOT/src/bin/Release/net48
 
 # PostgreSQL: the cluster, the role, the database and the schema.
