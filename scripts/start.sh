@@ -39,6 +39,9 @@ su postgres -c "psql -qtAc \"select 1 from pg_roles where rolname='$DB_USER'\"" 
 su postgres -c "psql -qtAc \"select 1 from pg_database where datname='$DB_NAME'\"" | grep -q 1 ||
     su postgres -c "psql -qc \"create database $DB_NAME owner $DB_USER\""
 PGOPTIONS="-c client_min_messages=warning" PGPASSWORD=$DB_PASS psql -q -h 127.0.0.1 -U "$DB_USER" -d "$DB_NAME" -v ON_ERROR_STOP=1 -f "$ROOT/db/schema.sql"
+# The session's hospital (HOCODE), with two decimals, unless the database has it already.
+echo "INSERT INTO hospital (ho_code, ho_name) VALUES (:'hocode', :'hocode') ON CONFLICT DO NOTHING;" |
+    PGPASSWORD=$DB_PASS psql -q -h 127.0.0.1 -U "$DB_USER" -d "$DB_NAME" -v ON_ERROR_STOP=1 -v hocode="$HOCODE"
 
 # The site: static tree, markup pages, bin/ with the assembly, web.config with the settings.
 rm -rf "$SITE"
