@@ -36,6 +36,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>
         ''' Runs the script in the browser once the page has loaded, after a full postback and after
         ''' an UpdatePanel one alike. Each call gets its own key, so several scripts of one request all run.
+        ''' The flag the callers pass makes no difference to that.
         ''' </summary>
         Public Sub RunScript(ByVal page As Page, ByVal script As String, ByVal blnFlag As Boolean)
             ScriptManager.RegisterStartupScript(page, page.GetType(), Guid.NewGuid().ToString(), script, True)
