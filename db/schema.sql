@@ -3,7 +3,6 @@
 
 CREATE TABLE IF NOT EXISTS hospital (
     ho_code     varchar(10) PRIMARY KEY,
-    ho_name     varchar(100) NOT NULL,
     ho_decimal  numeric(2,0) NOT NULL DEFAULT 2
 );
 

@@ -40,7 +40,7 @@ su postgres -c "psql -qtAc \"select 1 from pg_database where datname='$DB_NAME'\
     su postgres -c "psql -qc \"create database $DB_NAME owner $DB_USER\""
 PGOPTIONS="-c client_min_messages=warning" PGPASSWORD=$DB_PASS psql -q -h 127.0.0.1 -U "$DB_USER" -d "$DB_NAME" -v ON_ERROR_STOP=1 -f "$ROOT/db/schema.sql"
 # The session's hospital (HOCODE), with two decimals, unless the database has it already.
-echo "INSERT INTO hospital (ho_code, ho_name) VALUES (:'hocode', :'hocode') ON CONFLICT DO NOTHING;" |
+echo "INSERT INTO hospital (ho_code) VALUES (:'hocode') ON CONFLICT DO NOTHING;" |
     PGPASSWORD=$DB_PASS psql -q -h 127.0.0.1 -U "$DB_USER" -d "$DB_NAME" -v ON_ERROR_STOP=1 -v hocode="$HOCODE"
 
 # The site: static tree, markup pages, bin/ with the assembly, web.config with the settings.
@@ -50,27 +50,18 @@ cp -r "$ROOT/src/TariffCodingV2" "$SITE/"
 cp "$OUT"/*.dll "$OUT"/*.pdb "$SITE/bin/"
 sed -i -e "s#@HOCODE@#$HOCODE#" -e "s#@LOGFILE@#$RUN/error.log#" \
     -e "s#@CONNECTION@#Host=127.0.0.1;Port=5432;Database=$DB_NAME;Username=$DB_USER;Password=$DB_PASS#" "$SITE/web.config"
-# ---- jQuery and jQuery UI for the page's script and dialogs (page resource, issue 3) ----------
-# From the npm registry into $RUN/npm (not committed), then into the site where the page links
-# them: ../js/jquery.min.js, ../jqueryui/jquery-ui.min.js and the theme
-# ../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css with its images/.
-NPM=$RUN/npm/node_modules
-if [ ! -f "$NPM/jquery/dist/jquery.min.js" ] || [ ! -f "$NPM/jquery-ui-dist/jquery-ui.min.js" ]; then
-    mkdir -p "$RUN/npm"
-    npm install --prefix "$RUN/npm" --no-save --no-audit --no-fund --silent jquery@3.8.0 jquery-ui-dist@1.13.3
-fi
-mkdir -p "$SITE/js" "$SITE/jqueryui/css/cupertino"
-cp "$NPM/jquery/dist/jquery.min.js" "$SITE/js/jquery.min.js"
-cp "$NPM/jquery-ui-dist/jquery-ui.min.js" "$SITE/jqueryui/jquery-ui.min.js"
-cp "$NPM/jquery-ui-dist/jquery-ui.min.css" "$SITE/jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css"
-cp -r "$NPM/jquery-ui-dist/images" "$SITE/jqueryui/css/cupertino/"
-# ---- end of the jQuery block -----------------------------------------------------------------
-: > "$RUN/error.log"
 
-# TariffCodingV2 page: Roslyn's vbc.exe for the stand-in stubs/vbnc (NuGet), and the libraries its
-# markup links under ../webresources/ (npm), copied into the site.
-dotnet restore "$ROOT/stubs/vbnc.proj" -nologo -v q
+# Front-end libraries from the npm registry (not committed), copied where the markup links them:
+# jQuery and jQuery UI for ~/IP/IpPackageBilling.aspx, and jQuery 1.11.2, Bootstrap and Font Awesome
+# under webresources/ for TariffCodingV2. Two folders, since the two pages want other jQuery versions.
+npm install --prefix "$RUN/npm" --no-audit --no-fund --loglevel=error jquery@3.8.0 jquery-ui-dist@1.13.3 >/dev/null
 npm install --prefix "$RUN/npm-webresources" --no-audit --no-fund --loglevel=error jquery@1.11.2 bootstrap@3.4.1 font-awesome@4.7.0 >/dev/null
+NM=$RUN/npm/node_modules
+mkdir -p "$SITE/js" "$SITE/jqueryui/css/cupertino"
+cp "$NM/jquery/dist/jquery.min.js" "$SITE/js/jquery.min.js"
+cp "$NM/jquery-ui-dist/jquery-ui.min.js" "$SITE/jqueryui/jquery-ui.min.js"
+cp "$NM/jquery-ui-dist/jquery-ui.min.css" "$SITE/jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css"
+cp -r "$NM/jquery-ui-dist/images" "$SITE/jqueryui/css/cupertino/"
 NM=$RUN/npm-webresources/node_modules WR=$SITE/webresources
 mkdir -p "$WR/js" "$WR/css" "$WR/fonts"
 cp "$NM/jquery/dist/jquery.js" "$WR/js/jquery-1.11.2.js"
@@ -78,8 +69,12 @@ cp "$NM/bootstrap/dist/js/bootstrap.min.js" "$WR/js/"
 cp "$NM/bootstrap/dist/css/bootstrap.min.css" "$NM/font-awesome/css/font-awesome.min.css" "$WR/css/"
 cp "$NM"/bootstrap/dist/fonts/* "$NM"/font-awesome/fonts/* "$WR/fonts/"
 
+# Roslyn's vbc.exe (NuGet) for the stand-in stubs/vbnc, which compiles TariffCodingV2's markup.
+dotnet restore "$ROOT/stubs/vbnc.proj" -nologo -v q
+
 # Servers.
 "$ROOT/scripts/stop.sh" >/dev/null 2>&1 || true
+: > "$RUN/error.log"
 MONO_IOMAP=all MONO_ENV_OPTIONS=--debug PATH="$ROOT/stubs:$PATH" \
     setsid fastcgi-mono-server4 /applications=/:"$SITE"/ /socket=tcp:127.0.0.1:"$FCGI_PORT" \
     > "$RUN/fastcgi.log" 2>&1 < /dev/null &

@@ -57,7 +57,7 @@ Public Class PageSession
         For i As Integer = 0 To changes.Length - 1 Step 2
             Dim name As String = changes(i)
             sent.RemoveAll(Function(f) f.Key = name)
-            If changes(i + 1) <> "" OrElse Not IsCheckbox(name) Then sent.Add(New KeyValuePair(Of String, String)(name, changes(i + 1)))
+            If changes(i + 1) <> "" OrElse Not checkboxes.Contains(name) Then sent.Add(New KeyValuePair(Of String, String)(name, changes(i + 1)))
         Next
         If button <> "" Then sent.Add(New KeyValuePair(Of String, String)(button, "x"))
         Read(client.PostAsync(url, New FormUrlEncodedContent(sent)).Result)
@@ -80,10 +80,6 @@ Public Class PageSession
     End Function
 
     Private checkboxes As New HashSet(Of String)
-
-    Private Function IsCheckbox(ByVal name As String) As Boolean
-        Return checkboxes.Contains(name)
-    End Function
 
     Private Sub Read(ByVal answer As HttpResponseMessage)
         Html = answer.Content.ReadAsStringAsync().Result

@@ -3,7 +3,7 @@
 TRUNCATE hospital, ip_param, patient, mrd_patient_message, doctor, room_type, bed, ip_admission, ip_insurance,
     room_occupancy, room_rent_detail, package_master, package_detail, patient_package, bill_line RESTART IDENTITY CASCADE;
 
-INSERT INTO hospital VALUES ('H01', 'Test Hospital', 3);
+INSERT INTO hospital VALUES ('H01', 3);
 INSERT INTO ip_param VALUES ('H01', 'Y', 2, 'O', 0);
 INSERT INTO doctor VALUES ('D01', 'Dr Rao');
 INSERT INTO room_type VALUES ('GEN', 'General Ward', 1000, 'N'), ('PVT', 'Private Room', 3000, 'N');

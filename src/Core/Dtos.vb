@@ -10,8 +10,6 @@ Namespace Cylaza.Mediware.CAS.Core
     ''' One hospital of the group; HospitalDecimal is the number of decimals every amount is shown with.
     ''' </summary>
     Public Class HospitalDto
-        Public Property HospitalCode As String
-        Public Property HospitalName As String
         Public Property HospitalDecimal As Decimal
     End Class
 

@@ -37,7 +37,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' The rent categories of one occupancy (rdn_amount a day); the room serial comes quoted.
         ''' </summary>
         Public Function GetCategoryForRoomRentForSummary(ByVal ipNo As String, ByVal hospitalCode As String, ByVal roomSlno As String, ByVal occupiedBy As String, ByVal fromDate As Date, ByVal toDate As Date) As DataTable
-            Return GetTable("SELECT d.rpc_scheme, d.rdn_amount FROM room_rent_detail d JOIN room_occupancy o ON o.rm_slno = d.rm_slno " &
+            Return GetTable("SELECT d.rdn_amount FROM room_rent_detail d JOIN room_occupancy o ON o.rm_slno = d.rm_slno " &
                             "JOIN ip_admission a ON a.ipd_ipno = o.ipd_ipno WHERE o.ipd_ipno = @p0 AND a.ho_code = @p1 AND d.rm_slno = @p2::int AND o.rmc_occupby = @p3",
                             ipNo, hospitalCode, roomSlno.Trim("'"c), occupiedBy)
         End Function

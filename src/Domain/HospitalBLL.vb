@@ -10,8 +10,8 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' </summary>
         Public Function Retrieve(ByVal objCriteria As Criteria) As List(Of HospitalDto)
             Dim list As New List(Of HospitalDto)
-            For Each row As DataRow In GetTable("SELECT ho_code, ho_name, ho_decimal FROM hospital WHERE ho_code = @p0", CurrentHospital()).Rows
-                list.Add(New HospitalDto With {.HospitalCode = row("ho_code"), .HospitalName = row("ho_name"), .HospitalDecimal = row("ho_decimal")})
+            For Each row As DataRow In GetTable("SELECT ho_decimal FROM hospital WHERE ho_code = @p0", CurrentHospital()).Rows
+                list.Add(New HospitalDto With {.HospitalDecimal = row("ho_decimal")})
             Next
             Return list
         End Function

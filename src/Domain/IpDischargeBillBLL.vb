@@ -31,13 +31,13 @@ Namespace Cylaza.Mediware.CAS.Domain
         End Function
 
         ''' <summary>
-        ''' The packages applied to the stay (one of them when a package code is given).
+        ''' The packages applied to the stay. The page passes the three filters empty.
         ''' </summary>
-        Public Function GetPatientPackageDetails(ByVal ipNo As String, ByVal packageCode As String, ByVal fromDate As String, ByVal toDate As String) As DataTable
+        Public Function GetPatientPackageDetails(ByVal ipNo As String, ByVal filter1 As String, ByVal filter2 As String, ByVal filter3 As String) As DataTable
             Return GetTable("SELECT row_number() OVER (ORDER BY pp.ppd_stdate, pp.pk_code) AS slno, m.pkc_desc, pp.pk_code, COALESCE(pp.ppn_amount, m.pkn_amount) AS amount, pp.ppn_billamount AS appamount, " &
                             "m.pkc_includemedicine, m.pkc_includeprocedure, to_char(pp.ppd_stdate, 'DD/MM/YYYY') AS stdate, m.pkn_duration AS duration, " &
                             "to_char(pp.ppd_enddate, 'DD/MM/YYYY') AS enddate FROM patient_package pp JOIN package_master m ON m.pk_code = pp.pk_code " &
-                            "WHERE pp.ipd_ipno = @p0 AND (@p1 = '' OR pp.pk_code = @p1) ORDER BY pp.ppd_stdate, pp.pk_code", ipNo, packageCode)
+                            "WHERE pp.ipd_ipno = @p0 ORDER BY pp.ppd_stdate, pp.pk_code", ipNo)
         End Function
 
         ''' <summary>

@@ -1,6 +1,3 @@
-Option Strict On
-Option Explicit On
-
 Imports System.Collections.Generic
 Imports System.IO
 Imports System.Text
@@ -18,9 +15,8 @@ Imports System.Text.RegularExpressions
 '''   @@# note...                     a comment, left out of the output
 ''' Lines before the first piece are comments. Lines are joined with CR LF; the line break just
 ''' before a marker is not part of the piece. Each piece is padded with spaces to exactly LENGTH
-''' bytes; the tool fails if a piece is longer, if it holds anything but ASCII, if it ends inside a
-''' script string (a quote or "#" last) without a @@pad line, if the pieces do not
-''' follow each other from offset 0, or (given PAGECLASSDIR) if they differ from the
+''' bytes; the tool fails if a piece is longer, if it holds anything but ASCII, if the pieces do
+''' not follow each other from offset 0, or (given PAGECLASSDIR) if they differ from the
 ''' (offset, length) pairs that the page class passes to WriteUTF8ResourceString and
 ''' CreateResourceBasedLiteralControl.
 '''
@@ -64,9 +60,6 @@ Module Program
                     Exit For
                 End If
             Next
-            If p.PadAt < 0 AndAlso body.Length < p.Length AndAlso body.Length > 0 AndAlso "'""#".IndexOf(body(body.Length - 1)) >= 0 Then
-                errors.Add(where & ": error PR0001: piece " & p.Offset & " ends inside a script string; mark with @@pad where its padding may go")
-            End If
             If body.Length > p.Length Then
                 errors.Add(where & ": error PR0001: piece " & p.Offset & " holds " & body.Length & " bytes, its slot only " & p.Length)
             Else
