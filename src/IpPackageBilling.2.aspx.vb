@@ -180,6 +180,8 @@ Partial Class IP_IpPackageBilling
                         ' the remaining days. ivoc carries the days still to place between passes.
                         Do
                             dr = roomdt.NewRow
+                            partdiscount = 0
+                            balAmt = 0
                             ' Slno runs across split rows, so one stay split in two takes two
                             ' numbers.
                             dr("Slno") = iSlno + 1
@@ -262,14 +264,15 @@ Partial Class IP_IpPackageBilling
 
                             Dim Balance2 As Double
                             Dim remainhrs As Double
-                            Balance2 = (((DateDiff(DateInterval.Day, CDate(dtOccup), CDate(dtRelteTime)) * 24) * 60) * 60 / 3600) Mod 1
+                            ' The hours the stay runs past its last whole day.
+                            Balance2 = (CDate(dtRelteTime) - CDate(dtOccup)).TotalHours Mod 24
                             remainhrs = Math.Round((((DateDiff(DateInterval.Day, CDate(dtOccup), CDate(dtRelteTime)) * 24) * 60) * 60 / 3600) / 24)
 
                             ROOMMOD = ApproximateBLLObj.GetRoomTypeCalc(dt.Rows(i)("bd_code"))
 
                             Dim Lvparthalf As Decimal = 0
                             If ROOMMOD = "Y" Then
-                                If TimeSpan.Parse(Balance2).Hours <= 12 And TimeSpan.Parse(Balance2).Minutes <> 0 Then
+                                If TimeSpan.FromHours(Balance2).Hours <= 12 And TimeSpan.FromHours(Balance2).TotalMinutes <> 0 Then
                                     ishalf = 0.5
                                     rpdays = CDbl(rpdays) + ishalf
                                 End If
@@ -458,9 +461,9 @@ Partial Class IP_IpPackageBilling
 
                                     'discount
                                     Dim roomrent_Total As Double
-                                    ' The discount base uses rpdays, the full computed stay, not
-                                    ' the days left on a split row.
-                                    roomrent_Total = CDbl(rpdays) * CDbl(roomrentdetl.rdnamount)
+                                    ' The discount base uses the row's own days, so each part of
+                                    ' a split stay takes the discount of its days.
+                                    roomrent_Total = CDbl(dr("Days")) * CDbl(roomrentdetl.rdnamount)
 
                                     ' With an insurance serial, hidCopaybased sets the order of
                                     ' copay and discount. Take a 1000.00 total with a 10% discount
@@ -495,6 +498,9 @@ Partial Class IP_IpPackageBilling
                                         dTotAmount = (roomrent_Total - discount)
                                     End If
 
+                                    ' Tax is taken on the amount after discount when Taxonnet is
+                                    ' "Y", else on the whole amount.
+                                    dTaxAMount = IIf(roomrentdetl.Taxonnet = "Y", dTotAmount, roomrent_Total) * decTaxPer / 100
                                     totTaxAmt += dTaxAMount
                                     balAmt += dTaxAMount
                                     partdiscount += discount

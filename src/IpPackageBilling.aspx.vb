@@ -214,9 +214,11 @@ Partial Public Class IP_IpPackageBilling
                     hidInsslno.Value = dtPatDetails.Rows(0)("Ins_Slno").ToString()
                     Dim dtCpBased As DataTable
                     dtCpBased = objDisBill.GetPatientInsurance(hidIpno.Value, Session("HoCode").ToString())
-                    ' With no insurance row, hidCopaybased keeps whatever value it already had.
+                    ' With no insurance row, hidCopaybased is emptied.
                     If dtCpBased.Rows.Count > 0 Then
                         hidCopaybased.Value = IIf(IsDBNull(dtCpBased.Rows(0)("Ip_Coperbasedon")), "", dtCpBased.Rows(0)("Ip_Coperbasedon"))
+                    Else
+                        hidCopaybased.Value = ""
                     End If
                     BindPackage()
                 Else
@@ -247,6 +249,9 @@ Partial Public Class IP_IpPackageBilling
             dtPackDetl = objDisBill.GetPatientPackageDetails(hidIpno.Value, "", "", "")
             If dtPackDetl.Rows.Count > 0 Then
                 rptPackage.DataSource = dtPackDetl
+                rptPackage.DataBind()
+            Else
+                rptPackage.DataSource = Nothing
                 rptPackage.DataBind()
             End If
         Catch ex As Exception

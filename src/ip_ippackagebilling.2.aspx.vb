@@ -25,7 +25,7 @@ Partial Class IP_IpPackageBilling
                 errormsg = objPatientStatuses.Rows(0).Item("DESCR").ToString()
 
                 If errormsg <> "" Then
-                    ObjCommon.RunScript(Me, "ShowError('Warning() ','" & errormsg & "');", False)
+                    ObjCommon.RunScript(Me, "ShowError('Warning() ','" & HttpUtility.JavaScriptStringEncode(errormsg) & "');", False)
                     txtPatientID.Value = ""
                     txtPatientID.Focus()
                     ClearData()
@@ -313,6 +313,7 @@ Partial Class IP_IpPackageBilling
 
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message() & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl(), ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','Failed to Save');", True)
         End Try
     End Sub
 

@@ -161,13 +161,13 @@ Partial Class IP_IpPackageBilling
                         If grpSno = 1 Then
 
                             Dim roomDt As New DataTable
-                            Dim roomQty As Integer
+                            Dim roomQty As Integer = 0
                             Dim billedQty As Integer
                             Dim balanceQty As Integer
 
 
-                            ' A blank Qty leaves the allowance unassigned for this row instead of
-                            ' failing on conversion.
+                            ' A blank Qty leaves the allowance at 0 for this row instead of failing
+                            ' on conversion.
                             If packDt.Rows(index)("Qty").ToString() <> "" Then
                                 roomQty = packDt.Rows(index)("Qty")
                             End If
@@ -192,7 +192,7 @@ Partial Class IP_IpPackageBilling
 
                                 Else
                                     billedQty = 0
-                                    balanceQty = 0
+                                    balanceQty = roomQty
 
                                 End If
                             Else
@@ -223,7 +223,7 @@ Partial Class IP_IpPackageBilling
                         ElseIf grpSno = 2 Or grpSno = 3 Or grpSno = 4 Then
 
                             Dim vstSurSerDt As New DataTable
-                            Dim vstQty As Integer
+                            Dim vstQty As Integer = 0
                             Dim billedQty As Integer
                             Dim balanceQty As Integer
 
@@ -248,7 +248,7 @@ Partial Class IP_IpPackageBilling
 
                                     Else
                                         billedQty = 0
-                                        balanceQty = 0
+                                        balanceQty = vstQty
                                     End If
 
                                 Else
@@ -275,7 +275,7 @@ Partial Class IP_IpPackageBilling
 
                                     Else
                                         billedQty = 0
-                                        balanceQty = 0
+                                        balanceQty = vstQty
                                     End If
 
                                 Else
@@ -302,7 +302,7 @@ Partial Class IP_IpPackageBilling
 
                                     Else
                                         billedQty = 0
-                                        balanceQty = 0
+                                        balanceQty = vstQty
                                     End If
 
                                 Else
@@ -329,7 +329,7 @@ Partial Class IP_IpPackageBilling
                         ElseIf grpSno = 5 Then
 
                             Dim billDt As New DataTable
-                            Dim billQty As Integer
+                            Dim billQty As Integer = 0
                             Dim billedQty As Integer
                             Dim balanceQty As Integer
 
@@ -351,7 +351,7 @@ Partial Class IP_IpPackageBilling
 
                                 Else
                                     billedQty = 0
-                                    balanceQty = 0
+                                    balanceQty = billQty
                                 End If
 
                             Else
@@ -378,7 +378,7 @@ Partial Class IP_IpPackageBilling
                         ElseIf grpSno = 6 Then
 
                             Dim phBillDt As New DataTable
-                            Dim phBillQty As Integer
+                            Dim phBillQty As Integer = 0
                             Dim billedQty As Integer
                             Dim balanceQty As Integer
 
@@ -399,7 +399,7 @@ Partial Class IP_IpPackageBilling
 
                                 Else
                                     billedQty = 0
-                                    balanceQty = 0
+                                    balanceQty = phBillQty
                                 End If
 
                             Else
@@ -458,7 +458,7 @@ Partial Class IP_IpPackageBilling
             ' The method name, the message and the requested URL are logged so that a failed AJAX
             ' call can be traced.
             gf.AddToLogFile("Method : " & Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return dic
         End Try
     End Function
 

@@ -23,6 +23,12 @@ Public Class SearchTests
         Dim codes As List(Of String) = page.RowFields("rptPackage", "hidPkcode")
         Assert.Single(codes)
         Assert.Equal("PK1", page.Value(codes(0)))
+        ' Then a patient marked for a package, with none applied yet and no insurance.
+        Sql("UPDATE ip_admission SET pkc_status = 'Y' WHERE ipd_ipno = 'IP3'")
+        page = page.Post("btnPatientSearch", "txtPatientID", "P1003")
+        Assert.Equal("Chetan Das", page.Value("txtName"))
+        Assert.Empty(page.RowFields("rptPackage", "hidPkcode"))
+        Assert.Equal("", page.Value("hidCopaybased"))
     End Sub
 End Class
 
@@ -53,6 +59,13 @@ Public Class SearchCheckTests
         Assert.Equal("Divya Rao", page.Value("txtName"))
         Assert.Single(page.RowFields("rptPackage", "hidPkcode"))
     End Sub
+
+    <Fact>
+    Public Sub BlockingMessageReachesTheScriptAsText()
+        Sql("UPDATE mrd_patient_message SET descr = 'Call Dr O''Brien' WHERE ptc_ptno = 'P1002'")
+        Dim page As PageSession = New PageSession().Open().Post("btnPatientSearch", "txtPatientID", "P1002")
+        Assert.Contains("ShowError('Warning() ','Call Dr O\u0027Brien');", page.Html)
+    End Sub
 End Class
 
 ''' <summary>The page method that shows one package's contents with what the stay has billed of it.</summary>
@@ -64,6 +77,9 @@ Public Class PackageDetailTests
     <Fact>
     Public Sub ShowsAllowanceBilledAndBalance()
         Sql("UPDATE bill_line SET pk_code = 'PK1', pkc_status = 'Y' WHERE billno = 'SB1'")
+        ' A visit billed under the package with quantity 0; the surgery, listed after the visits, has no quantity.
+        Sql("UPDATE bill_line SET pk_code = 'PK1', pkc_status = 'Y', qty = 0 WHERE billno = 'VB1'")
+        Sql("UPDATE package_detail SET pdn_qty = NULL WHERE pdc_type = 'SUR'")
         Dim body As New Net.Http.StringContent("{""paramData"":{""pkCode"":""PK1"",""IpNo"":""IP1"",""ShowBillQty"":""Y""}}", Text.Encoding.UTF8, "application/json")
         Dim answer As String = New Net.Http.HttpClient().PostAsync(BaseUrl & "/IP/IpPackageBilling.aspx/GetPackageDetails", body).Result.Content.ReadAsStringAsync().Result
         Dim detail As String = Text.Json.JsonDocument.Parse(answer).RootElement.GetProperty("d").GetProperty("Detail").GetString()
@@ -72,5 +88,7 @@ Public Class PackageDetailTests
         Assert.Matches("X-Ray Knee</td>\s*<td class='TAL W2'>2</td>\s*<td class='TAL W2'>1</td>\s*<td class='TAL W2'>1</td>", detail)
         ' Room: three days allowed, none billed yet.
         Assert.Matches("Ward</td>\s*<td class='TAL W2'>3</td>\s*<td class='TAL W2'>0</td>\s*<td class='TAL W2'>3</td>", detail)
+        Assert.Matches("Consultation</td>\s*<td class='TAL W2'>2</td>\s*<td class='TAL W2'>0</td>\s*<td class='TAL W2'>2</td>", detail)
+        Assert.Matches("Surgery</td>\s*<td class='TAL W2'></td>\s*<td class='TAL W2'>0</td>\s*<td class='TAL W2'>0</td>", detail)
     End Sub
 End Class

@@ -53,9 +53,19 @@ Public Class TransactionTests
         Dim page As PageSession = ChoosePackage().Post("btSplit", "hidSelRmslno", "1", "hidSelOccupby", "P", "hidSelDays", "3")
         Assert.Equal({"3000.000", "1000.000", "6000.000"}, Column(page, "rptRomDetl", "hidNet"))
         Assert.Equal({"E", "N", ""}, Column(page, "rptRomDetl", "hidAddrow"))
+        ' Each part takes the 10 % discount of its own days.
+        Assert.Equal({"300.000", "100.000", "0.000"}, Column(page, "rptRomDetl", "hidDiscount"))
         ' The private room is outside the package: split by the user's day.
         page = ChoosePackage().Post("btSplit", "hidSelRmslno", "2", "hidSelOccupby", "P", "hidSelDays", "1")
         Assert.Equal({"4000.000", "3000.000", "3000.000"}, Column(page, "rptRomDetl", "hidNet"))
+    End Sub
+
+    <Fact>
+    Public Sub HalfDayRoomTypeChargesAPartDayAsHalf()
+        ' The general ward stay ends four hours into its fifth day.
+        Sql("UPDATE room_type SET rtc_calc = 'Y' WHERE rt_code = 'GEN'")
+        Sql("UPDATE room_occupancy SET rmd_relesedate = rmd_relesedate + interval '5 hours' WHERE rm_slno = 1")
+        Assert.Equal("4500.000", Column(ChoosePackage(), "rptRomDetl", "hidNet")(0))
     End Sub
 
     <Fact>
