@@ -41,7 +41,7 @@ Public Class SearchCheckTests
     <Theory>
     <InlineData("", "Please enter Patient ID")>
     <InlineData("X999", "No such patient is available")>
-    <InlineData("P1002", "Records pending with MRD")>
+    <InlineData("P1002", "ShowError('Warning() ','Records pending with Dr O\u0027Brien');")>
     <InlineData("P1003", "Patient is not marked for Package")>
     <InlineData("P1004", "Patient already billed")>
     <InlineData("P1005", "Patient not discharged")>
@@ -58,13 +58,6 @@ Public Class SearchCheckTests
         Dim page As PageSession = New PageSession().Open("?CallFrom=DISBILL").Post("btnPatientSearch", "txtPatientID", "P1004")
         Assert.Equal("Divya Rao", page.Value("txtName"))
         Assert.Single(page.RowFields("rptPackage", "hidPkcode"))
-    End Sub
-
-    <Fact>
-    Public Sub BlockingMessageReachesTheScriptAsText()
-        Sql("UPDATE mrd_patient_message SET descr = 'Call Dr O''Brien' WHERE ptc_ptno = 'P1002'")
-        Dim page As PageSession = New PageSession().Open().Post("btnPatientSearch", "txtPatientID", "P1002")
-        Assert.Contains("ShowError('Warning() ','Call Dr O\u0027Brien');", page.Html)
     End Sub
 End Class
 

@@ -14,7 +14,7 @@ INSERT INTO patient VALUES
     ('P1003', 'Mr', 'CHETAN DAS', '', '', '', '', NULL),
     ('P1004', 'Mrs', 'DIVYA RAO', '', '', '', '', NULL),
     ('P1005', 'Mr', 'EKNATH PAI', '', '', '', '', NULL);
-INSERT INTO mrd_patient_message VALUES ('P1002', 'Records pending with MRD'), ('P1001', '');
+INSERT INTO mrd_patient_message VALUES ('P1002', 'Records pending with Dr O''Brien'), ('P1001', '');
 INSERT INTO ip_admission VALUES
     ('IP1', 'P1001', 'H01', current_date - 6 + time '10:00', 'B02', 'D01', NULL, 'Y', 'INS1', ''),
     ('IP3', 'P1003', 'H01', current_date - 3 + time '10:00', 'B01', 'D01', NULL, 'N', NULL, ''),
