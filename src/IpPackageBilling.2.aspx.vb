@@ -1453,9 +1453,10 @@ Partial Class IP_IpPackageBilling
             ' after the grids and totals are set.
             _genFun.RunScript(Me, "ExcludeItemDetails();", False)
         Catch ex As Exception
-            ' Any error is logged and swallowed. Sections bound before the failure stay bound, and
+            ' Any error is logged and shown. Sections bound before the failure stay bound, and
             ' the hidden totals keep whatever they held.
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','Failed to load package details');", False)
         End Try
 
     End Sub

@@ -235,6 +235,8 @@ Partial Public Class IP_IpPackageBilling
 
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, "ShowError('Warning','Failed to load patient');", False)
+            ClearData()
         End Try
     End Sub
     Public Sub BindPackage()
