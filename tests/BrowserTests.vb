@@ -4,7 +4,7 @@ Imports OpenQA.Selenium.Support.UI
 Imports Xunit
 
 ''' <summary>
-''' The page in a browser (issue 3): its markup and script, from the page's string resource, start
+''' The page in a browser: its markup and script, from the page's string resource, start
 ''' the server's actions. Debian's chromium and chromedriver; nothing is downloaded.
 ''' </summary>
 Public Class BrowserTests

@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>Saving the package billing (issue 6), and clearing the screen.</summary>
+''' <summary>Saving the package billing, and clearing the screen.</summary>
 Public Class SaveTests
     Public Sub New()
         Seed()

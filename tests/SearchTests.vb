@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>Patient search (issue 4): the patient, the admission and the packages applied to it.</summary>
+''' <summary>Patient search: the patient, the admission and the packages applied to it.</summary>
 Public Class SearchTests
     Public Sub New()
         Seed()

@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports Xunit
 
-''' <summary>Package transactions (issue 5): the six sections laid out against the package.</summary>
+''' <summary>Package transactions: the six sections laid out against the package.</summary>
 Public Class TransactionTests
     Public Sub New()
         Seed()
