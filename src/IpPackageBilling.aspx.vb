@@ -55,16 +55,14 @@ Partial Public Class IP_IpPackageBilling
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
-            Dim hos As New Cylaza.Mediware.CAS.Core.HospitalDto
-            Dim HosDto As New Cylaza.Mediware.CAS.Core.HospitalDto
             Dim HosBll As New HospitalBLL
             Dim objCrit As New Cylaza.Mediware.CAS.Core.Criteria
             ' An empty hospital result gives Nothing here, and the next line then throws into the
             ' Catch, skipping the first-load setup below.
-            HosDto = HosBll.Retrieve(objCrit).ElementAtOrDefault(0)
+            Dim HosDto As Cylaza.Mediware.CAS.Core.HospitalDto = HosBll.Retrieve(objCrit).ElementAtOrDefault(0)
             ' Convert.ToInt32 on a Decimal rounds half to even, so a HospitalDecimal of 2.5 gives
             ' 2 and 3.5 gives 4. The hidden field passes this count to client script.
-            decCount = Convert.ToInt32(Convert.ToDecimal(HosDto.HospitalDecimal))
+            decCount = Convert.ToInt32(HosDto.HospitalDecimal)
             ' This runs on every request, postbacks included, so the hidden value is present after
             ' each partial update.
             hidDeccount.Value = decCount
@@ -124,7 +122,6 @@ Partial Public Class IP_IpPackageBilling
 
         Dim strPtValid As String
         Dim objRegBLL As New RegistrationBLL
-        Dim objIPBill As New IPAdmissionBLL
         If txtPatientID.Value = "" Then
             _genFun.RunScript(Me, "ShowError('Warning','Please enter Patient ID');", False)
             txtPatientID.Focus()
@@ -136,7 +133,6 @@ Partial Public Class IP_IpPackageBilling
             ' and the screen use the converted form.
             patNo = objPtBLL.PatientNumberConvert(patNo.Trim())
             txtPatientID.Value = patNo
-            strPtValid = ""
             strPtValid = objRegBLL.CheckValidOpNumber(txtPatientID.Value)
             ' The validity check returns a string, and both "False" and "0" mean the number was
             ' not found.
@@ -163,11 +159,8 @@ Partial Public Class IP_IpPackageBilling
             Dim objBill As New BillingBLL
             Dim patNo As String = txtPatientID.Value
             If Not CheckBlockPatient(patNo) Then Exit Sub
-            Dim dtDues As New DataTable
             Dim patstatus As String
-            Dim PtDetlu As String
             patstatus = objBill.CheckPatientAdmittedStatus(patNo)
-            PtDetlu = ""
 
             ' The inpatient number is looked up per hospital code, so Session("HoCode") must be
             ' set, or ToString throws into the Catch.
@@ -242,9 +235,8 @@ Partial Public Class IP_IpPackageBilling
     Public Sub BindPackage()
         Try
 
-            Dim dtPackDetl As New DataTable
+            Dim dtPackDetl As DataTable
             Dim objDisBill As New IpDischargeBillBLL
-            dtPackDetl.Clear()
 
             ' Package lines are fetched for the current hidIpno only, with the other three filters
             ' passed empty.
