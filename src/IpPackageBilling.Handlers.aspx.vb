@@ -16,7 +16,6 @@ Partial Class IP_IpPackageBilling
         Dim objPatientStatuses As DataTable
 
         objMRDPatientLinkingBLL = New MRDPatientLinkingBLL()
-        objPatientStatuses = New DataTable()
         Dim errormsg As String = ""
         Dim ObjCommon As New GenFunction
         Try
@@ -36,7 +35,6 @@ Partial Class IP_IpPackageBilling
             End If
             Return True
         Catch ex As Exception
-            Dim ObjAddToLog As New GenFunction
             ObjCommon.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message() & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl(), ex, "", "")
             Return False
         End Try
@@ -100,24 +98,19 @@ Partial Class IP_IpPackageBilling
 
     Protected Sub btSave_Click(sender As Object, e As EventArgs) Handles btSave.Click
         Try
-            Dim Total As Double
             If txtPackname.Value = "" Then
                 setalert("Select any package from applied package list")
 
                 Return
             End If
-            Dim ObjListPatientPackageBillDtos As New List(Of PatientPackageBillDto)
-
             Dim ObjBillListDto As New List(Of PatientPackageBillDto)
             Dim ObjBillDto As PatientPackageBillDto
-            Dim Amount As Double
             Dim IpNo As String = hidIpno.Value, ReasonCode As String = hidReason.Value
             Dim TotalPkgAmount As Double = FormatNumber(hidTotAmount.Value, decCount, , , TriState.False)
             Dim objIPDischargeBLL As IPDischargeBLL
             Dim DischargeType As String
-            Dim DcBllBL As IpDischargeBillBLL
+            Dim objDisBill As IpDischargeBillBLL
             Dim Status As String
-            Dim PkgCode As String
             objIPDischargeBLL = New IPDischargeBLL
             DischargeType = objIPDischargeBLL.CheckDischarge(IpNo)
 
@@ -129,12 +122,11 @@ Partial Class IP_IpPackageBilling
                 Dim RomPkcode As String = CType(rptRomDetl.Items(Itm).FindControl("hidRomPkcode"), HtmlInputHidden).Value
                 Dim Occupdate As String = CType(rptRomDetl.Items(Itm).FindControl("hidOccupdate"), HtmlInputHidden).Value
                 Dim DateoccupDT As Date
-                Dim Split As String = CType(rptRomDetl.Items(Itm).FindControl("hidSplit"), HtmlInputHidden).Value
-                Dim RmcSplit As String = Split
+                Dim RmcSplit As String = CType(rptRomDetl.Items(Itm).FindControl("hidSplit"), HtmlInputHidden).Value
                 _genFun.ConvertToDate(Occupdate, DateoccupDT, "dd/MM/yyyy hh:mm:ss tt")
-                Dim RelseDate As String = CType(rptRomDetl.Items(Itm).FindControl("hidReleasedate"), HtmlInputHidden).Value
+                Dim ReleaseDate As String = CType(rptRomDetl.Items(Itm).FindControl("hidReleasedate"), HtmlInputHidden).Value
                 Dim DateRelDt As Date
-                _genFun.ConvertToDate(RelseDate, DateRelDt, "dd/MM/yyyy hh:mm:ss tt")
+                _genFun.ConvertToDate(ReleaseDate, DateRelDt, "dd/MM/yyyy hh:mm:ss tt")
                 Dim ReleaseType As String = CType(rptRomDetl.Items(Itm).FindControl("hidReleasetype"), HtmlInputHidden).Value
                 ObjBillDto.Billslno = BillSlno
                 ObjBillDto.Occupby = Occupy
@@ -161,8 +153,6 @@ Partial Class IP_IpPackageBilling
                 Dim Billslno As String = CType(rptSvcDetl.Items(Itm).FindControl("hidBillslno"), HtmlInputHidden).Value
                 Dim Itemcode As String = CType(rptSvcDetl.Items(Itm).FindControl("hidItemcode"), HtmlInputHidden).Value
                 Dim SvcPkcode As String = CType(rptSvcDetl.Items(Itm).FindControl("hidSvcPkcode"), HtmlInputHidden).Value
-                Amount = Val(CType(rptSvcDetl.Items(Itm).FindControl("hidNet"), HtmlInputHidden).Value)
-                Total += Amount
                 ObjBillDto.Billslno = Billslno
                 ObjBillDto.Itemcode = Itemcode
                 ObjBillDto.Pkcode = SvcPkcode
@@ -183,8 +173,6 @@ Partial Class IP_IpPackageBilling
                     ObjBillDto = New PatientPackageBillDto
                     Dim Billslno As String = CType(rptVstDetl.Items(Itm).FindControl("hidBillslno"), HtmlInputHidden).Value
                     Dim VstPkcode As String = CType(rptVstDetl.Items(Itm).FindControl("hidVstPkcode"), HtmlInputHidden).Value
-                    Amount = Val(CType(rptVstDetl.Items(Itm).FindControl("hidNet"), HtmlInputHidden).Value)
-                    Total += Amount
                     ObjBillDto.Billslno = Billslno
                     ObjBillDto.Pkcode = VstPkcode
                     ObjBillDto.Ipno = IpNo
@@ -202,8 +190,6 @@ Partial Class IP_IpPackageBilling
                 Dim Itemcode As String = CType(rptBillDetl.Items(Itm).FindControl("hidItemcode"), HtmlInputHidden).Value
                 Dim Billcnt As String = CType(rptBillDetl.Items(Itm).FindControl("hidBillcnt"), HtmlInputHidden).Value
                 Dim BillPkcode As String = CType(rptBillDetl.Items(Itm).FindControl("hidBillPkcode"), HtmlInputHidden).Value
-                Amount = Val(CType(rptBillDetl.Items(Itm).FindControl("hidNet"), HtmlInputHidden).Value)
-                Total += Amount
                 ObjBillDto.Billslno = Billslno
                 ObjBillDto.Pkcode = BillPkcode
                 ObjBillDto.Itemcode = Itemcode
@@ -227,8 +213,6 @@ Partial Class IP_IpPackageBilling
                 Dim Itcdocno As String = CType(rptPhbDetl.Items(Itm).FindControl("hidItcdocno"), HtmlInputHidden).Value
                 Dim Itemcode As String = CType(rptPhbDetl.Items(Itm).FindControl("hidItemcode"), HtmlInputHidden).Value
                 Dim PhbPkcode As String = CType(rptPhbDetl.Items(Itm).FindControl("hidPhbPkcode"), HtmlInputHidden).Value
-                Amount = Val(CType(rptPhbDetl.Items(Itm).FindControl("hidNet"), HtmlInputHidden).Value)
-                Total += Amount
                 ObjBillDto.Billslno = Billslno
                 ObjBillDto.Pkcode = PhbPkcode
                 ObjBillDto.Itemcode = Itemcode
@@ -252,8 +236,6 @@ Partial Class IP_IpPackageBilling
                     ObjBillDto = New PatientPackageBillDto
                     Dim Billslno As String = CType(rptSurDetl.Items(Itm).FindControl("hidBillslno"), HtmlInputHidden).Value
                     Dim SurPkcode As String = CType(rptSurDetl.Items(Itm).FindControl("hidSurPkcode"), HtmlInputHidden).Value
-                    Amount = Val(CType(rptSurDetl.Items(Itm).FindControl("hidNet"), HtmlInputHidden).Value)
-                    Total += Amount
                     ObjBillDto.Billslno = Billslno
                     ObjBillDto.Pkcode = SurPkcode
                     ObjBillDto.Ipno = IpNo
@@ -265,12 +247,11 @@ Partial Class IP_IpPackageBilling
 
             Next
 
-            DcBllBL = New IpDischargeBillBLL
-            Status = DcBllBL.SavePatientPackageBillDetails(ObjBillListDto, ReasonCode, hidPkcode.Value, TotalPkgAmount, hidIpno.Value, txtAmount.Value)
+            objDisBill = New IpDischargeBillBLL
+            Status = objDisBill.SavePatientPackageBillDetails(ObjBillListDto, ReasonCode, hidPkcode.Value, TotalPkgAmount, hidIpno.Value, txtAmount.Value)
 
             If Status = "True" Then
-                Dim Msg As String = "Data saved successfully."
-                _genFun.RunScript(Me, "ShowError('Info','" + Msg + "');", True)
+                _genFun.RunScript(Me, "ShowError('Info','Data saved successfully.');", True)
                 txtPackname.Value = ""
                 hidPkcode.Value = ""
                 txtAmount.Value = ""
@@ -307,8 +288,7 @@ Partial Class IP_IpPackageBilling
 
                 BindPackage()
             Else
-                Dim Msg As String = "Failed to Save"
-                _genFun.RunScript(Me, "ShowError('Warning','" + Msg + "');", True)
+                _genFun.RunScript(Me, "ShowError('Warning','Failed to Save');", True)
             End If
 
         Catch ex As Exception
