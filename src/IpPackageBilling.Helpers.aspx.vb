@@ -33,10 +33,9 @@ Partial Public Class IP_IpPackageBilling
     Protected WithEvents hidSelOccupby As Global.System.Web.UI.HtmlControls.HtmlInputHidden
 
     ''' <summary>
-    ''' A new page object is created for every request, postbacks included. These helpers are
-    ''' therefore built again on each request and keep nothing from earlier ones.
+    ''' A new page object is created for every request, postbacks included. This helper is
+    ''' therefore built again on each request and keeps nothing from earlier ones.
     ''' </summary>
-    Private _ipAdmissionBll As IPAdmissionBLL = New IPAdmissionBLL()
     Private _genFun As New GenFunction
 
     ''' <summary>

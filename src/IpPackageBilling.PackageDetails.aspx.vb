@@ -25,7 +25,6 @@ Partial Class IP_IpPackageBilling
     ''' </summary>
     <WebMethod()>
     Public Shared Function GetPackageDetails(paramData As Dictionary(Of String, String)) As Dictionary(Of String, String)
-        Dim objOPFR As New OPBillBLL
         Dim dic As New Dictionary(Of String, String)
         Dim sbFR As New StringBuilder
         Dim packDt As New DataTable

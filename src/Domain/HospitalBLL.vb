@@ -18,16 +18,4 @@ Namespace Cylaza.Mediware.CAS.Domain
 
     End Class
 
-    ''' <summary>
-    ''' Admission services; the screen only creates it.
-    ''' </summary>
-    Public Class IPAdmissionBLL
-    End Class
-
-    ''' <summary>
-    ''' Outpatient billing services; the screen only creates it.
-    ''' </summary>
-    Public Class OPBillBLL
-    End Class
-
 End Namespace
