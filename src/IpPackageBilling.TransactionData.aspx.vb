@@ -50,10 +50,6 @@ Partial Class IP_IpPackageBilling
             Dim ROOMMOD As String
             Dim dtOccup As DateTime
             Dim dtRelteTime As DateTime
-            Dim packentrydatetimeTime As TimeSpan
-            Dim releaestime As TimeSpan
-            Dim Accomodation As Decimal
-            Dim BillingDays As Double
             Dim ishalf As Double
             Dim dtparamDetail As DataTable
             Dim dtCatwised As DataTable
@@ -64,7 +60,6 @@ Partial Class IP_IpPackageBilling
             Dim dTaxAMount As Double
             Dim averageAmtroomrent As Double
             Dim discountamount As Double
-            Dim averageAmt1 As Double
             Dim partdiscount As Double
             Dim dtSvcFrom, dtSvcTo As Date
             Dim dtBilFrom, dtBilTo As Date
@@ -127,12 +122,7 @@ Partial Class IP_IpPackageBilling
 
                 Dim dtRomdiscount As New DataTable
                 Dim decGroupAmnt As Decimal = 0
-                Dim totGross As Decimal = 0
-                Dim totTax As Decimal = 0
-                Dim totNet As Decimal = 0
-                Dim TotNetamt As Decimal = 0
                 Dim tot As Decimal = 0
-                Dim totTaxAmt As Double = 0.0
                 Dim balAmt As Double = 0.0
 
                 roomdt.Columns.Add("Slno")
@@ -173,7 +163,6 @@ Partial Class IP_IpPackageBilling
                     For i = 0 To dt.Rows.Count - 1
                         averageAmtroomrent = 0
                         discountamount = 0
-                        averageAmt1 = 0
                         partdiscount = 0
                         ' Each pass adds one display row. A pass that uses up the allowed days on
                         ' a longer stay sets bIsSplit, and the loop runs again to add a row for
@@ -209,14 +198,12 @@ Partial Class IP_IpPackageBilling
                             _genFun.ConvertToDate(dr("Rmd_Occupdate"), dtOccup, "dd/MM/yyyy hh:mm:ss tt")
                             _genFun.ConvertToDate(dr("Rmd_Relesedate"), dtRelteTime, "dd/MM/yyyy hh:mm:ss tt")
 
-                            rpamt = ""
                             rpamt = dBilBllObj.GetPatientRommRentAmount(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
 
-                            rpdays = ""
                             rpdays = dBilBllObj.GetPatientRommRentDays(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
                             releasetypeTime = ApproximateBLLObj.GetRoomRentBaseHr().ToString
 
-                            beddetl = dBilBllObj.GetIsHalfDayFromBed(dt.Rows(i)("BD_CODE").ToString).ToString
+                            beddetl = dBilBllObj.GetIsHalfDayFromBed(dt.Rows(i)("BD_CODE").ToString)
 
                             ' With half-day rent off, a discharge-type ("D") release by the
                             ' patient ("P") from a bed not marked half-day gets one extra day.
@@ -231,8 +218,6 @@ Partial Class IP_IpPackageBilling
                                         If dtOccup.TimeOfDay < dtRelteTime.TimeOfDay Then
                                             ' The graceHour text is converted to a number of hours
                                             ' here.
-                                            packentrydatetimeTime = dtOccup.AddHours(graceHour).TimeOfDay
-                                            releaestime = dtRelteTime.TimeOfDay
                                             ' Only whole hours are compared. An occupancy at 10:40
                                             ' with 2 grace hours gives hour 12. A release at 13:10
                                             ' (hour 13) adds a day; one at 12:59 (hour 12) does
@@ -259,18 +244,12 @@ Partial Class IP_IpPackageBilling
                                 If (hour <> "") Then _genFun.ConvertToDate(hour, dtRelteTime, "dd/MM/yyyy hh:mm:ss tt")
                             End If
 
-                            Accomodation = Math.Floor(DateDiff(DateInterval.Day, CDate(dtOccup).Date, CDate(dtRelteTime).Date))
-                            BillingDays = Math.Floor(DateDiff(DateInterval.Day, CDate(dtOccup), CDate(dtRelteTime)) * 24 * 60 * 60 / 3600)
-
                             Dim Balance2 As Double
-                            Dim remainhrs As Double
                             ' The hours the stay runs past its last whole day.
-                            Balance2 = (CDate(dtRelteTime) - CDate(dtOccup)).TotalHours Mod 24
-                            remainhrs = Math.Round((((DateDiff(DateInterval.Day, CDate(dtOccup), CDate(dtRelteTime)) * 24) * 60) * 60 / 3600) / 24)
+                            Balance2 = (dtRelteTime - dtOccup).TotalHours Mod 24
 
                             ROOMMOD = ApproximateBLLObj.GetRoomTypeCalc(dt.Rows(i)("bd_code"))
 
-                            Dim Lvparthalf As Decimal = 0
                             If ROOMMOD = "Y" Then
                                 If TimeSpan.FromHours(Balance2).Hours <= 12 And TimeSpan.FromHours(Balance2).TotalMinutes <> 0 Then
                                     ishalf = 0.5
@@ -300,8 +279,6 @@ Partial Class IP_IpPackageBilling
 
                             ' The room serial number is passed wrapped in single quotes.
                             Dim partdq As String = "'"
-                            Dim rpt As Decimal = 0
-                            dtparamDetail = New DataTable
                             dtparamDetail = ApproximateBLLObj.GetCategoryForRoomRentForSummary(hidIpno.Value, Session("HoCode").ToString, partdq & dt.Rows(i)("RM_SLNO").ToString & partdq, dt.Rows(i)("RMC_OCCUPBY").ToString, Date.MinValue, Date.MinValue)
                             ' When category rows exist, their summed rdn_amount replaces the rent
                             ' from GetPatientRommRentAmount for this pass.
@@ -312,7 +289,6 @@ Partial Class IP_IpPackageBilling
                                 rpamt = averageAmtroomrent
                             End If
 
-                            averageAmt1 = CDbl(decGroupAmnt.ToString.Trim)
                             If rpamt = "" Then
                                 dr("Rent") = "0.00"
                                 rpamt = "0.00"
@@ -439,7 +415,6 @@ Partial Class IP_IpPackageBilling
 
 
                             'tax and discount
-                            dtCatwised = New DataTable
                             dtCatwised = dBilBllObj.GetCategoryWiseDetl(dt.Rows(i)("RM_SLNO"), hidIpno.Value, dr("RT_CODE"), dr("OccupBy"), "")
                             If dtCatwised.Rows.Count > 0 Then
 
@@ -457,7 +432,6 @@ Partial Class IP_IpPackageBilling
                                     roomrentdetl.Taxonnet = IIf(IsDBNull(dtCatwised.Rows(k)("RMC_TAXONNET")), Nothing, dtCatwised.Rows(k)("RMC_TAXONNET"))
 
                                     Dim decTaxPer As Double = CDbl(roomrentdetl.Taxper)
-                                    Dim decSplitPer As Double = CDbl(roomrentdetl.Taxsplitper)
 
                                     'discount
                                     Dim roomrent_Total As Double
@@ -501,7 +475,6 @@ Partial Class IP_IpPackageBilling
                                     ' Tax is taken on the amount after discount when Taxonnet is
                                     ' "Y", else on the whole amount.
                                     dTaxAMount = IIf(roomrentdetl.Taxonnet = "Y", dTotAmount, roomrent_Total) * decTaxPer / 100
-                                    totTaxAmt += dTaxAMount
                                     balAmt += dTaxAMount
                                     partdiscount += discount
                                 Next
@@ -560,11 +533,7 @@ Partial Class IP_IpPackageBilling
                             roomdt.Rows.Add(dr)
                             iSlno = iSlno + 1
                         Loop While bIsSplit
-                        TotNetamt = CDbl(TotNetamt) + rpamt
                         tot = tot + discountamount
-                        totGross = totGross + CDbl(dr("TotalNet"))
-                        totTax = totTax + CDbl(dr("TotalTax"))
-                        totNet = totNet + CDbl(dr("Discount"))
 
                     Next
                     rptRomDetl.DataSource = roomdt
