@@ -23,10 +23,10 @@ Partial Class IP_IpPackageBilling
             Dim dBilBllObj As New Cylaza.Mediware.CAS.Domain.IpDischargeBillBLL
             Dim ApproximateBLLObj As New Cylaza.Mediware.CAS.Domain.ApproximateBLL
             Dim dt As New DataTable
-            Dim rmdt As New DataTable
+            Dim packDt As New DataTable
             Dim dr As DataRow
-            Dim NewDate As Date
-            Dim dtdate As Date
+            Dim dtAdmission As Date
+            Dim dtToday As Date
             Dim sBillDate As String
             Dim sStartDate As String
             Dim sEndDate As String
@@ -37,28 +37,28 @@ Partial Class IP_IpPackageBilling
             Dim dBillDis As Double
             Dim iPackQty As Integer
             Dim iCtr As Integer
-            Dim ivoc As Integer
+            Dim iDaysLeft As Integer
             Dim i As Integer
             Dim hlfdayrent As String
             Dim graceHour As String
             Dim packagemode As String
-            Dim hour As String
-            Dim rpamt As String
-            Dim rpdays As String
-            Dim releasetypeTime As String
-            Dim beddetl As String
-            Dim ROOMMOD As String
+            Dim baseHour As String
+            Dim rentAmount As String
+            Dim rentDays As String
+            Dim roomRentBaseHr As String
+            Dim bedHalfDay As String
+            Dim roomTypeCalc As String
             Dim dtOccup As DateTime
-            Dim dtRelteTime As DateTime
+            Dim dtReleaseTime As DateTime
             Dim ishalf As Double
-            Dim dtparamDetail As DataTable
-            Dim dtCatwised As DataTable
+            Dim dtRentCategories As DataTable
+            Dim dtCategoryWise As DataTable
             Dim roomrentdetl As Cylaza.Mediware.CAS.Core.RoomRentdetlDto
-            Dim coAveAmt As Double
-            Dim dTotAmount As Double
+            Dim copayAmount As Double
+            Dim dNetAmount As Double
             Dim discount As Double
             Dim dTaxAMount As Double
-            Dim averageAmtroomrent As Double
+            Dim categoryRent As Double
             Dim discountamount As Double
             Dim partdiscount As Double
             Dim dtSvcFrom, dtSvcTo As Date
@@ -67,11 +67,11 @@ Partial Class IP_IpPackageBilling
             Dim tNetAmt As Double
             Dim tGrossAmt As Double
 
-            Dim sProCode As String = ""
-            Dim sProPk As String = hidPkcode.Value
+            Dim sRowPkCode As String = ""
+            Dim sPkCode As String = hidPkcode.Value
             Dim dTotAppAmt As Double = 0.0
             Dim dTotBilAmt As Double = 0.0
-            Dim bIsPackDtlnew As Boolean = True
+            Dim bIsAllIncluded As Boolean = True
             Dim bIsIncludeMed As Boolean
             Dim bIsIncludeProc As Boolean
 
@@ -123,7 +123,7 @@ Partial Class IP_IpPackageBilling
                 Dim dtRomdiscount As New DataTable
                 Dim decGroupAmnt As Decimal = 0
                 Dim tot As Decimal = 0
-                Dim balAmt As Double = 0.0
+                Dim rowTax As Double = 0.0
 
                 roomdt.Columns.Add("Slno")
                 roomdt.Columns.Add("Bdc_No")
@@ -149,28 +149,27 @@ Partial Class IP_IpPackageBilling
                 roomdt.Columns.Add("Rmc_Packagemode")
                 roomdt.Columns.Add("Rmc_Split")
 
-                ' NewDate (admission) and dtdate (today) are used only for the same-day
-                ' minimum-charge test further down.
-                _genFun.ConvertToDate(txtAdmissionDate.Value, NewDate, "dd/MM/yyyy")
-                _genFun.ConvertToDate(Date.Now.Date, dtdate, "dd/MM/yyyy")
+                ' dtAdmission and dtToday are used only for the same-day minimum-charge test further down.
+                _genFun.ConvertToDate(txtAdmissionDate.Value, dtAdmission, "dd/MM/yyyy")
+                _genFun.ConvertToDate(Date.Now.Date, dtToday, "dd/MM/yyyy")
                 dt = dBilBllObj.GetPatientRommRentDetails("", "", hidIpno.Value, Session("HoCode").ToString, Date.Now.Date, "")
-                rmdt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "ROM")
+                packDt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "ROM")
                 ' Qty is made writable because the matching loops below write the remaining
                 ' package quantity back into it.
-                rmdt.Columns("Qty").ReadOnly = False
+                packDt.Columns("Qty").ReadOnly = False
 
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
-                        averageAmtroomrent = 0
+                        categoryRent = 0
                         discountamount = 0
                         partdiscount = 0
                         ' Each pass adds one display row. A pass that uses up the allowed days on
                         ' a longer stay sets bIsSplit, and the loop runs again to add a row for
-                        ' the remaining days. ivoc carries the days still to place between passes.
+                        ' the remaining days. iDaysLeft carries the days still to place between passes.
                         Do
                             dr = roomdt.NewRow
                             partdiscount = 0
-                            balAmt = 0
+                            rowTax = 0
                             ' Slno runs across split rows, so one stay split in two takes two
                             ' numbers.
                             dr("Slno") = iSlno + 1
@@ -184,7 +183,7 @@ Partial Class IP_IpPackageBilling
                             dr("Rm_Slno") = dt.Rows(i)("Rm_Slno").ToString
                             ' On a second pass this is the remainder left by the first pass; on a
                             ' first pass it is replaced by the computed days below.
-                            dr("Days") = ivoc
+                            dr("Days") = iDaysLeft
                             dr("Rmc_Split") = dt.Rows(i)("Rmc_Split").ToString
 
                             dtRomdiscount = dBilBllObj.GetRMDiscount(dt.Rows(i)("Rm_Slno").ToString, hidIpno.Value)
@@ -193,37 +192,37 @@ Partial Class IP_IpPackageBilling
                                     discountamount += (decGroupAmnt * CDec(dtRomdiscount.Rows(j)("rdn_discountper").ToString)) / 100
                                 Next
                             End If
-                            hour = ApproximateBLLObj.GetRommRentBaseHour()
-                            If hour = "" Then hour = "0"
+                            baseHour = ApproximateBLLObj.GetRommRentBaseHour()
+                            If baseHour = "" Then baseHour = "0"
                             _genFun.ConvertToDate(dr("Rmd_Occupdate"), dtOccup, "dd/MM/yyyy hh:mm:ss tt")
-                            _genFun.ConvertToDate(dr("Rmd_Relesedate"), dtRelteTime, "dd/MM/yyyy hh:mm:ss tt")
+                            _genFun.ConvertToDate(dr("Rmd_Relesedate"), dtReleaseTime, "dd/MM/yyyy hh:mm:ss tt")
 
-                            rpamt = dBilBllObj.GetPatientRommRentAmount(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
+                            rentAmount = dBilBllObj.GetPatientRommRentAmount(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
 
-                            rpdays = dBilBllObj.GetPatientRommRentDays(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
-                            releasetypeTime = ApproximateBLLObj.GetRoomRentBaseHr().ToString
+                            rentDays = dBilBllObj.GetPatientRommRentDays(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
+                            roomRentBaseHr = ApproximateBLLObj.GetRoomRentBaseHr().ToString
 
-                            beddetl = dBilBllObj.GetIsHalfDayFromBed(dt.Rows(i)("BD_CODE").ToString)
+                            bedHalfDay = dBilBllObj.GetIsHalfDayFromBed(dt.Rows(i)("BD_CODE").ToString)
 
                             ' With half-day rent off, a discharge-type ("D") release by the
                             ' patient ("P") from a bed not marked half-day gets one extra day.
                             ' This happens when the release time of day passes the occupancy time
                             ' plus the grace hours.
                             If hlfdayrent = "N" Then
-                                If dt.Rows(i)("RMC_RELESETYPE").ToString = "D" And dt.Rows(i)("RMC_OCCUPBY").ToString = "P" And beddetl = "N" Then
+                                If dt.Rows(i)("RMC_RELESETYPE").ToString = "D" And dt.Rows(i)("RMC_OCCUPBY").ToString = "P" And bedHalfDay = "N" Then
 
                                     ' A stay that starts and ends on the same date never gets the
                                     ' extra day.
-                                    If dtOccup.Date <> dtRelteTime.Date Then
-                                        If dtOccup.TimeOfDay < dtRelteTime.TimeOfDay Then
+                                    If dtOccup.Date <> dtReleaseTime.Date Then
+                                        If dtOccup.TimeOfDay < dtReleaseTime.TimeOfDay Then
                                             ' The graceHour text is converted to a number of hours
                                             ' here.
                                             ' Only whole hours are compared. An occupancy at 10:40
                                             ' with 2 grace hours gives hour 12. A release at 13:10
                                             ' (hour 13) adds a day; one at 12:59 (hour 12) does
                                             ' not.
-                                            If dtOccup.AddHours(graceHour).TimeOfDay.Hours < dtRelteTime.TimeOfDay.Hours Then
-                                                rpdays = CDec(rpdays) + 1
+                                            If dtOccup.AddHours(graceHour).TimeOfDay.Hours < dtReleaseTime.TimeOfDay.Hours Then
+                                                rentDays = CDec(rentDays) + 1
                                             End If
                                         End If
                                     End If
@@ -233,35 +232,35 @@ Partial Class IP_IpPackageBilling
 
                             ' A same-day admission with a discharge-type release and zero counted
                             ' days is billed one day, provided the base-hour setting is 0.
-                            If rpdays = 0 And NewDate = dtdate And dt.Rows(i)("RMC_RELESETYPE").ToString = "D" And releasetypeTime = 0.0 Then
-                                rpdays = 1
+                            If rentDays = 0 And dtAdmission = dtToday And dt.Rows(i)("RMC_RELESETYPE").ToString = "D" And roomRentBaseHr = 0.0 Then
+                                rentDays = 1
                             End If
 
                             ' An open occupancy has no release date, so the end of the stay is
                             ' taken from the room-rent base-hour setting.
                             If IsDBNull(dt.Rows(i)("RMD_RELESEDATE")) Then
-                                dtRelteTime = CDate(ApproximateBLLObj.GetRommRentBaseHour)
-                                If (hour <> "") Then _genFun.ConvertToDate(hour, dtRelteTime, "dd/MM/yyyy hh:mm:ss tt")
+                                dtReleaseTime = CDate(ApproximateBLLObj.GetRommRentBaseHour)
+                                If (baseHour <> "") Then _genFun.ConvertToDate(baseHour, dtReleaseTime, "dd/MM/yyyy hh:mm:ss tt")
                             End If
 
-                            Dim Balance2 As Double
+                            Dim extraHours As Double
                             ' The hours the stay runs past its last whole day.
-                            Balance2 = (dtRelteTime - dtOccup).TotalHours Mod 24
+                            extraHours = (dtReleaseTime - dtOccup).TotalHours Mod 24
 
-                            ROOMMOD = ApproximateBLLObj.GetRoomTypeCalc(dt.Rows(i)("bd_code"))
+                            roomTypeCalc = ApproximateBLLObj.GetRoomTypeCalc(dt.Rows(i)("bd_code"))
 
-                            If ROOMMOD = "Y" Then
-                                If TimeSpan.FromHours(Balance2).Hours <= 12 And TimeSpan.FromHours(Balance2).TotalMinutes <> 0 Then
+                            If roomTypeCalc = "Y" Then
+                                If TimeSpan.FromHours(extraHours).Hours <= 12 And TimeSpan.FromHours(extraHours).TotalMinutes <> 0 Then
                                     ishalf = 0.5
-                                    rpdays = CDbl(rpdays) + ishalf
+                                    rentDays = CDbl(rentDays) + ishalf
                                 End If
                             End If
 
-                            ' This is the second pass of a split. The row covers the last ivoc
+                            ' This is the second pass of a split. The row covers the last iDaysLeft
                             ' days before release, is marked as a split row, and clears bIsSplit
                             ' so the loop ends unless the package step splits it again.
                             If bIsSplit = True Then
-                                dr("Rmd_Occupdate") = _genFun.GetDateString(dtRelteTime.AddDays(-ivoc), "dd/MM/yyyy hh:mm:ss tt")
+                                dr("Rmd_Occupdate") = _genFun.GetDateString(dtReleaseTime.AddDays(-iDaysLeft), "dd/MM/yyyy hh:mm:ss tt")
                                 dr("Rmd_Relesedate") = dt.Rows(i)("Rmd_Relesedate").ToString
                                 bIsSplit = False
                                 dr("AddRow") = "N"
@@ -272,39 +271,39 @@ Partial Class IP_IpPackageBilling
                                 ' On the first pass the row starts with all computed days, and
                                 ' sSplit = "Y" tells the package step below that this is the first
                                 ' pass.
-                                dr("Days") = rpdays
-                                ivoc = rpdays
+                                dr("Days") = rentDays
+                                iDaysLeft = rentDays
                                 sSplit = "Y"
                             End If
 
                             ' The room serial number is passed wrapped in single quotes.
-                            Dim partdq As String = "'"
-                            dtparamDetail = ApproximateBLLObj.GetCategoryForRoomRentForSummary(hidIpno.Value, Session("HoCode").ToString, partdq & dt.Rows(i)("RM_SLNO").ToString & partdq, dt.Rows(i)("RMC_OCCUPBY").ToString, Date.MinValue, Date.MinValue)
+                            Dim quote As String = "'"
+                            dtRentCategories = ApproximateBLLObj.GetCategoryForRoomRentForSummary(hidIpno.Value, Session("HoCode").ToString, quote & dt.Rows(i)("RM_SLNO").ToString & quote, dt.Rows(i)("RMC_OCCUPBY").ToString, Date.MinValue, Date.MinValue)
                             ' When category rows exist, their summed rdn_amount replaces the rent
                             ' from GetPatientRommRentAmount for this pass.
-                            If dtparamDetail.Rows.Count > 0 Then
-                                For j As Integer = 0 To dtparamDetail.Rows.Count - 1
-                                    averageAmtroomrent += CDbl(dtparamDetail.Rows(j)("rdn_amount").ToString)
+                            If dtRentCategories.Rows.Count > 0 Then
+                                For j As Integer = 0 To dtRentCategories.Rows.Count - 1
+                                    categoryRent += CDbl(dtRentCategories.Rows(j)("rdn_amount").ToString)
                                 Next
-                                rpamt = averageAmtroomrent
+                                rentAmount = categoryRent
                             End If
 
-                            If rpamt = "" Then
+                            If rentAmount = "" Then
                                 dr("Rent") = "0.00"
-                                rpamt = "0.00"
+                                rentAmount = "0.00"
                             Else
                                 ' Group digits are turned off so that CDbl and Val can read the
                                 ' text back; Val would stop at a thousands separator.
-                                dr("Rent") = FormatNumber(CDec(rpamt.ToString.Trim), decCount, , , TriState.False)
+                                dr("Rent") = FormatNumber(CDec(rentAmount.ToString.Trim), decCount, , , TriState.False)
                             End If
 
-                            averageAmtroomrent = 0
+                            categoryRent = 0
 
-                            sProCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                            sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
                             ' A room row can draw on the package only when it carries no package
                             ' or this package, matching is on, and the package has room entries.
-                            If ((sProCode = "" Or sProCode = sProPk) And bIsPkInclude = True And rmdt.Rows.Count > 0) Then
-                                For s = 0 To rmdt.Rows.Count - 1
+                            If ((sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True And packDt.Rows.Count > 0) Then
+                                For s = 0 To packDt.Rows.Count - 1
 
                                     ' On the first pass for the room and occupant the user picked,
                                     ' the day limit is the user's day count instead of the package
@@ -312,55 +311,55 @@ Partial Class IP_IpPackageBilling
                                     If sSplit = "Y" And dr("Rm_Slno") = hidSelRmslno.Value And dr("Occupby") = hidSelOccupby.Value Then
                                         iCtr = Val(hidSelDays.Value)
                                     Else
-                                        iCtr = rmdt.Rows(s)("Qty")
+                                        iCtr = packDt.Rows(s)("Qty")
                                     End If
 
                                     ' Only the picked room and occupant are matched. Every other
                                     ' row keeps its days and stays outside the package unless it
                                     ' already carries this package code.
                                     If dr("Rm_Slno") = hidSelRmslno.Value And dr("Occupby") = hidSelOccupby.Value Then
-                                        If (rmdt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Or sSplit = "Y") And iCtr > 0 Then
+                                        If (packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Or sSplit = "Y") And iCtr > 0 Then
                                             ' Example: a 5-day stay with a limit of 3. When the
                                             ' room type matches, this row gets 3 days and the
                                             ' package quantity drops by 3 on the first pass. The
-                                            ' row ends 2 days before release, ivoc becomes 2, and
+                                            ' row ends 2 days before release, iDaysLeft becomes 2, and
                                             ' bIsSplit adds a second row for the last 2 days.
-                                            If ivoc > iCtr Then
+                                            If iDaysLeft > iCtr Then
                                                 dr("Days") = iCtr
-                                                If rmdt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
+                                                If packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
                                                     If sSplit <> "Y" Then
-                                                        rmdt.Rows(s)("Qty") = 0
-                                                        rmdt.AcceptChanges()
+                                                        packDt.Rows(s)("Qty") = 0
+                                                        packDt.AcceptChanges()
                                                     Else
-                                                        rmdt.Rows(s)("Qty") = rmdt.Rows(s)("Qty") - iCtr
-                                                        rmdt.AcceptChanges()
+                                                        packDt.Rows(s)("Qty") = packDt.Rows(s)("Qty") - iCtr
+                                                        packDt.AcceptChanges()
                                                     End If
                                                 End If
-                                                ivoc = ivoc - iCtr
+                                                iDaysLeft = iDaysLeft - iCtr
                                                 dr("Rmd_Occupdate") = dt.Rows(i)("Rmd_Occupdate").ToString
-                                                dr("Rmd_Relesedate") = _genFun.GetDateString(dtRelteTime.AddDays(-ivoc), "dd/MM/yyyy hh:mm:ss tt")
+                                                dr("Rmd_Relesedate") = _genFun.GetDateString(dtReleaseTime.AddDays(-iDaysLeft), "dd/MM/yyyy hh:mm:ss tt")
                                                 dr("Releasetype") = "T"
                                                 dr("Addrow") = "E"
                                                 dr("Rmc_Split") = IIf(sSplit = "Y", "Y", "N")
                                                 bIsSplit = True
-                                            ElseIf iCtr > ivoc Then
-                                                dr("Days") = ivoc
-                                                If rmdt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
-                                                    rmdt.Rows(s)("Qty") = iCtr - ivoc
-                                                    rmdt.AcceptChanges()
+                                            ElseIf iCtr > iDaysLeft Then
+                                                dr("Days") = iDaysLeft
+                                                If packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
+                                                    packDt.Rows(s)("Qty") = iCtr - iDaysLeft
+                                                    packDt.AcceptChanges()
                                                 End If
                                             Else
-                                                dr("Days") = ivoc
-                                                If rmdt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
-                                                    rmdt.Rows(s)("Qty") = 0
-                                                    rmdt.AcceptChanges()
+                                                dr("Days") = iDaysLeft
+                                                If packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
+                                                    packDt.Rows(s)("Qty") = 0
+                                                    packDt.AcceptChanges()
                                                 End If
                                             End If
 
                                             ' A row that was split only because it is on its first
                                             ' pass, without a room-type match, is not counted as
                                             ' included.
-                                            If rmdt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
+                                            If packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
                                                 bIsInclude = True
                                             End If
                                             ' Only the first package row that passes is used.
@@ -377,31 +376,31 @@ Partial Class IP_IpPackageBilling
                                 If sSplit = "Y" And dr("Rm_Slno") = hidSelRmslno.Value And dr("Occupby") = hidSelOccupby.Value Then
                                     iCtr = Val(hidSelDays.Value)
                                 Else
-                                    iCtr = ivoc
+                                    iCtr = iDaysLeft
                                 End If
 
                                 If sSplit = "Y" And iCtr > 0 Then
-                                    If ivoc > iCtr Then
+                                    If iDaysLeft > iCtr Then
                                         dr("Days") = iCtr
                                         If sSplit <> "Y" Then
-                                            ivoc = 0
+                                            iDaysLeft = 0
                                         Else
-                                            ivoc = ivoc - iCtr
+                                            iDaysLeft = iDaysLeft - iCtr
                                         End If
 
                                         dr("Rmd_Occupdate") = dt.Rows(i)("Rmd_Occupdate").ToString
-                                        dr("Rmd_Relesedate") = _genFun.GetDateString(dtRelteTime.AddDays(-ivoc), "dd/MM/yyyy hh:mm:ss tt")
+                                        dr("Rmd_Relesedate") = _genFun.GetDateString(dtReleaseTime.AddDays(-iDaysLeft), "dd/MM/yyyy hh:mm:ss tt")
                                         dr("Releasetype") = "T"
                                         dr("Addrow") = "E"
                                         dr("Rmc_Split") = IIf(sSplit = "Y", "Y", "N")
                                         bIsSplit = True
-                                    ElseIf iCtr > ivoc Then
-                                        dr("Days") = ivoc
-                                        ivoc = iCtr - ivoc
-                                        rmdt.AcceptChanges()
+                                    ElseIf iCtr > iDaysLeft Then
+                                        dr("Days") = iDaysLeft
+                                        iDaysLeft = iCtr - iDaysLeft
+                                        packDt.AcceptChanges()
                                     Else
-                                        dr("Days") = ivoc
-                                        ivoc = 0
+                                        dr("Days") = iDaysLeft
+                                        iDaysLeft = 0
                                     End If
                                     ' Every first pass with a positive day count reaches here, so
                                     ' such rows are added to dTotBilAmt below and left enabled.
@@ -415,21 +414,21 @@ Partial Class IP_IpPackageBilling
 
 
                             'tax and discount
-                            dtCatwised = dBilBllObj.GetCategoryWiseDetl(dt.Rows(i)("RM_SLNO"), hidIpno.Value, dr("RT_CODE"), dr("OccupBy"), "")
-                            If dtCatwised.Rows.Count > 0 Then
+                            dtCategoryWise = dBilBllObj.GetCategoryWiseDetl(dt.Rows(i)("RM_SLNO"), hidIpno.Value, dr("RT_CODE"), dr("OccupBy"), "")
+                            If dtCategoryWise.Rows.Count > 0 Then
 
-                                For k = 0 To dtCatwised.Rows.Count - 1
+                                For k = 0 To dtCategoryWise.Rows.Count - 1
                                     roomrentdetl = New Cylaza.Mediware.CAS.Core.RoomRentdetlDto
                                     ' IIf evaluates both branches, which does no harm here. A null
                                     ' column becomes Nothing, and CDbl reads Nothing as 0, so a
                                     ' missing amount or percentage adds no discount.
-                                    roomrentdetl.rpcscheme = IIf(IsDBNull(dtCatwised.Rows(k)("RPC_SCHEME")), Nothing, dtCatwised.Rows(k)("RPC_SCHEME"))
-                                    roomrentdetl.rdnamount = IIf(IsDBNull(dtCatwised.Rows(k)("RDN_AMOUNT")), Nothing, dtCatwised.Rows(k)("RDN_AMOUNT"))
-                                    roomrentdetl.discountperc = IIf(IsDBNull(dtCatwised.Rows(k)("RDN_DISCOUNTPER")), Nothing, dtCatwised.Rows(k)("RDN_DISCOUNTPER"))
-                                    roomrentdetl.coperc = IIf(IsDBNull(dtCatwised.Rows(k)("IP_COPAYMENTOER")), Nothing, dtCatwised.Rows(k)("IP_COPAYMENTOER"))
-                                    roomrentdetl.Taxper = IIf(IsDBNull(dtCatwised.Rows(k)("RMN_TAXPER")), Nothing, dtCatwised.Rows(k)("RMN_TAXPER"))
-                                    roomrentdetl.Taxsplitper = IIf(IsDBNull(dtCatwised.Rows(k)("RMN_TAXSPLITPER")), Nothing, dtCatwised.Rows(k)("RMN_TAXSPLITPER"))
-                                    roomrentdetl.Taxonnet = IIf(IsDBNull(dtCatwised.Rows(k)("RMC_TAXONNET")), Nothing, dtCatwised.Rows(k)("RMC_TAXONNET"))
+                                    roomrentdetl.rpcscheme = IIf(IsDBNull(dtCategoryWise.Rows(k)("RPC_SCHEME")), Nothing, dtCategoryWise.Rows(k)("RPC_SCHEME"))
+                                    roomrentdetl.rdnamount = IIf(IsDBNull(dtCategoryWise.Rows(k)("RDN_AMOUNT")), Nothing, dtCategoryWise.Rows(k)("RDN_AMOUNT"))
+                                    roomrentdetl.discountperc = IIf(IsDBNull(dtCategoryWise.Rows(k)("RDN_DISCOUNTPER")), Nothing, dtCategoryWise.Rows(k)("RDN_DISCOUNTPER"))
+                                    roomrentdetl.coperc = IIf(IsDBNull(dtCategoryWise.Rows(k)("IP_COPAYMENTOER")), Nothing, dtCategoryWise.Rows(k)("IP_COPAYMENTOER"))
+                                    roomrentdetl.Taxper = IIf(IsDBNull(dtCategoryWise.Rows(k)("RMN_TAXPER")), Nothing, dtCategoryWise.Rows(k)("RMN_TAXPER"))
+                                    roomrentdetl.Taxsplitper = IIf(IsDBNull(dtCategoryWise.Rows(k)("RMN_TAXSPLITPER")), Nothing, dtCategoryWise.Rows(k)("RMN_TAXSPLITPER"))
+                                    roomrentdetl.Taxonnet = IIf(IsDBNull(dtCategoryWise.Rows(k)("RMC_TAXONNET")), Nothing, dtCategoryWise.Rows(k)("RMC_TAXONNET"))
 
                                     Dim decTaxPer As Double = CDbl(roomrentdetl.Taxper)
 
@@ -450,50 +449,50 @@ Partial Class IP_IpPackageBilling
 
                                             'discount
                                             discount = roomrent_Total * CDbl(roomrentdetl.discountperc) / 100
-                                            coAveAmt = roomrent_Total * CDbl(roomrentdetl.coperc) / 100
-                                            dTotAmount = (roomrent_Total - discount)
+                                            copayAmount = roomrent_Total * CDbl(roomrentdetl.coperc) / 100
+                                            dNetAmount = (roomrent_Total - discount)
                                         ElseIf hidCopaybased.Value = "N" Then
                                             discount = roomrent_Total * CDbl(roomrentdetl.discountperc) / 100
-                                            dTotAmount = (roomrent_Total - discount)
-                                            coAveAmt = dTotAmount * CDbl(roomrentdetl.coperc) / 100
+                                            dNetAmount = (roomrent_Total - discount)
+                                            copayAmount = dNetAmount * CDbl(roomrentdetl.coperc) / 100
                                         ElseIf hidCopaybased.Value = "D" Then
                                             'copay
-                                            coAveAmt = roomrent_Total * CDbl(roomrentdetl.coperc) / 100
+                                            copayAmount = roomrent_Total * CDbl(roomrentdetl.coperc) / 100
 
                                             'discount
-                                            discount = (roomrent_Total - coAveAmt) * CDbl(roomrentdetl.discountperc) / 100
-                                            dTotAmount = (roomrent_Total - discount)
+                                            discount = (roomrent_Total - copayAmount) * CDbl(roomrentdetl.discountperc) / 100
+                                            dNetAmount = (roomrent_Total - discount)
                                         End If
                                     Else
                                         ' Without an insurance serial the amounts are worked out
                                         ' as in mode "G".
                                         discount = roomrent_Total * CDbl(roomrentdetl.discountperc) / 100
-                                        coAveAmt = roomrent_Total * CDbl(roomrentdetl.coperc) / 100
-                                        dTotAmount = (roomrent_Total - discount)
+                                        copayAmount = roomrent_Total * CDbl(roomrentdetl.coperc) / 100
+                                        dNetAmount = (roomrent_Total - discount)
                                     End If
 
                                     ' Tax is taken on the amount after discount when Taxonnet is
                                     ' "Y", else on the whole amount.
-                                    dTaxAMount = IIf(roomrentdetl.Taxonnet = "Y", dTotAmount, roomrent_Total) * decTaxPer / 100
-                                    balAmt += dTaxAMount
+                                    dTaxAMount = IIf(roomrentdetl.Taxonnet = "Y", dNetAmount, roomrent_Total) * decTaxPer / 100
+                                    rowTax += dTaxAMount
                                     partdiscount += discount
                                 Next
                             End If
 
-                            dr("TotalTax") = FormatNumber(balAmt, decCount, , , TriState.False)
+                            dr("TotalTax") = FormatNumber(rowTax, decCount, , , TriState.False)
                             dr("Discount") = FormatNumber(partdiscount, decCount, , , TriState.False)
 
                             ' Rows already billed under this package are coloured and summed into
                             ' dTotAppAmt as already applied. Every row that is matched or included
                             ' adds to dTotBilAmt.
-                            If sProCode = sProPk Or bIsInclude Then
-                                If sProCode = sProPk Then
+                            If sRowPkCode = sPkCode Or bIsInclude Then
+                                If sRowPkCode = sPkCode Then
                                     dr("Pkc_Color") = "Y"
                                     dTotAppAmt = dTotAppAmt + Val(dr("TotalNet"))
 
                                     dr("Pkc_Status") = "Y"
                                     dr("Pkc_Enable") = "Y"
-                                    dr("Pk_Code") = sProPk
+                                    dr("Pk_Code") = sPkCode
                                 Else
                                     dr("Pkc_Color") = "N"
                                     dr("Pkc_Status") = "N"
@@ -510,9 +509,9 @@ Partial Class IP_IpPackageBilling
                             Else
                                 ' Any row left outside the package stops the header include box
                                 ' from being ticked.
-                                bIsPackDtlnew = False
+                                bIsAllIncluded = False
                                 dr("Pkc_Color") = "N"
-                                dr("Pk_Code") = sProCode
+                                dr("Pk_Code") = sRowPkCode
 
                                 dr("Pkc_Status") = "N"
                                 ' A row carrying another package's code is disabled; one with no
@@ -539,7 +538,7 @@ Partial Class IP_IpPackageBilling
                     rptRomDetl.DataSource = roomdt
                     rptRomDetl.DataBind()
 
-                    If bIsPackDtlnew = True Then
+                    If bIsAllIncluded = True Then
                         ' Controls(0) is the header item, so the header template must hold
                         ' chkRomInclude. The box is ticked only when every row was included.
                         CType(rptRomDetl.Controls(0).FindControl("chkRomInclude"), HtmlInputCheckBox).Checked = True
@@ -551,7 +550,7 @@ Partial Class IP_IpPackageBilling
             iSlno = 0
             bIsSplit = False
             bIsInclude = False
-            bIsPackDtlnew = True
+            bIsAllIncluded = True
 
             'Svc
             If sMode = "" Or sMode = "SVR" Then
@@ -577,8 +576,8 @@ Partial Class IP_IpPackageBilling
                 _genFun.ConvertToDate(txtSvcTo.Value, dtSvcTo, "dd/MM/yyyy")
 
                 dt = dBilBllObj.GetPackageBillingDetails(hidIpno.Value, "SVR", dtSvcFrom, dtSvcTo)
-                rmdt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "SVR")
-                rmdt.Columns("Qty").ReadOnly = False
+                packDt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "SVR")
+                packDt.Columns("Qty").ReadOnly = False
 
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
@@ -595,14 +594,14 @@ Partial Class IP_IpPackageBilling
                         dr("Qty") = iCtr
                         dBillRate = Val(dt.Rows(i)("Rate"))
                         dBillDis = Val(dt.Rows(i)("Discount"))
-                        sProCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                        sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
 
-                        If (sProCode = "" Or sProCode = sProPk) And bIsPkInclude = True Then
+                        If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
 
-                            For s = 0 To rmdt.Rows.Count - 1
-                                iPackQty = rmdt.Rows(s)("Qty")
-                                sStartDate = rmdt.Rows(s)("St_Date")
-                                sEndDate = rmdt.Rows(s)("End_Date")
+                            For s = 0 To packDt.Rows.Count - 1
+                                iPackQty = packDt.Rows(s)("Qty")
+                                sStartDate = packDt.Rows(s)("St_Date")
+                                sEndDate = packDt.Rows(s)("End_Date")
                                 _genFun.ConvertToDate(sStartDate, pkStartdt, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(sEndDate, pkEnddt, "dd/MM/yyyy")
                                 sBillDate = dt.Rows(i)("Billdate")
@@ -611,24 +610,24 @@ Partial Class IP_IpPackageBilling
                                 ' Package quantity is used up row by row, so the order of the bill
                                 ' rows decides which lines fall inside the package. A bill date on
                                 ' the start or end date counts as inside.
-                                If (rmdt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
+                                If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
                                     ' The row keeps its full quantity and is included; only the
                                     ' package's remaining quantity is capped at 0.
                                     If (iCtr > iPackQty) Then
                                         dr("Qty") = iCtr
-                                        rmdt.Rows(s)("Qty") = 0
+                                        packDt.Rows(s)("Qty") = 0
 
                                         iCtr = iCtr - iPackQty
-                                        rmdt.AcceptChanges()
+                                        packDt.AcceptChanges()
                                         bIsSplit = True
                                     ElseIf (iPackQty > iCtr) Then
                                         dr("Qty") = iCtr
-                                        rmdt.Rows(s)("Qty") = iPackQty - iCtr
-                                        rmdt.AcceptChanges()
+                                        packDt.Rows(s)("Qty") = iPackQty - iCtr
+                                        packDt.AcceptChanges()
                                     Else
                                         dr("Qty") = iCtr
-                                        rmdt.Rows(s)("Qty") = 0
-                                        rmdt.AcceptChanges()
+                                        packDt.Rows(s)("Qty") = 0
+                                        packDt.AcceptChanges()
                                     End If
                                     bIsInclude = True
                                     Exit For
@@ -644,20 +643,20 @@ Partial Class IP_IpPackageBilling
                         dr("Discount") = FormatNumber(Val(dBillDis), decCount, , , TriState.False)
                         dr("Net") = FormatNumber((Val(dr("Qty")) * dBillRate) - dBillDis, decCount, , , TriState.False)
 
-                        If sProCode = sProPk Or bIsInclude = True Then
-                            If sProCode = sProPk Then
+                        If sRowPkCode = sPkCode Or bIsInclude = True Then
+                            If sRowPkCode = sPkCode Then
                                 dr("Pkc_Color") = "Y"
                                 dTotAppAmt = dTotAppAmt + Val(dr("Net"))
                             End If
-                            dr("Pk_Code") = sProPk
+                            dr("Pk_Code") = sPkCode
                             dr("Pkc_Status") = "Y"
                             dr("Pkc_Enable") = "Y"
                             dTotBilAmt = dTotBilAmt + Val(dr("Net"))
                             bIsInclude = False
                         Else
-                            bIsPackDtlnew = False
+                            bIsAllIncluded = False
                             dr("Pkc_Color") = "N"
-                            dr("Pk_Code") = sProCode
+                            dr("Pk_Code") = sRowPkCode
                             dr("Pkc_Status") = "N"
                             dr("Pkc_Enable") = IIf(dr("Pk_Code") = "", "Y", "N")
                         End If
@@ -669,7 +668,7 @@ Partial Class IP_IpPackageBilling
                     rptSvcDetl.DataSource = svcdt
                     rptSvcDetl.DataBind()
 
-                    If bIsPackDtlnew = True Then
+                    If bIsAllIncluded = True Then
                         CType(rptSvcDetl.Controls(0).FindControl("chkSvcInclude"), HtmlInputCheckBox).Checked = True
                         CType(rptSvcDetl.Controls(0).FindControl("chkNewSvcInclude"), HtmlInputCheckBox).Checked = True
                     End If
@@ -679,7 +678,7 @@ Partial Class IP_IpPackageBilling
             iSlno = 0
             bIsSplit = False
             bIsInclude = False
-            bIsPackDtlnew = True
+            bIsAllIncluded = True
 
             'vst
             If sMode = "" Then
@@ -699,8 +698,8 @@ Partial Class IP_IpPackageBilling
                 vstdt.Columns.Add("Pkc_Enable")
 
                 dt = dBilBllObj.GetPackageBillingDetails(hidIpno.Value, "VST", Date.MinValue, Date.MinValue)
-                rmdt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "VST")
-                rmdt.Columns("Qty").ReadOnly = False
+                packDt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "VST")
+                packDt.Columns("Qty").ReadOnly = False
 
                 If dt.Rows.Count > 0 Then
 
@@ -717,23 +716,23 @@ Partial Class IP_IpPackageBilling
                         dr("Net") = FormatNumber(Val(dt.Rows(i)("Net")), decCount, , , TriState.False)
 
 
-                        sProCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
-                        If (sProCode = "" Or sProCode = sProPk) And bIsPkInclude = True Then
+                        sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                        If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
 
-                            For s = 0 To rmdt.Rows.Count - 1
-                                iPackQty = rmdt.Rows(s)("Qty")
-                                sStartDate = rmdt.Rows(s)("St_Date")
-                                sEndDate = rmdt.Rows(s)("End_Date")
+                            For s = 0 To packDt.Rows.Count - 1
+                                iPackQty = packDt.Rows(s)("Qty")
+                                sStartDate = packDt.Rows(s)("St_Date")
+                                sEndDate = packDt.Rows(s)("End_Date")
                                 _genFun.ConvertToDate(sStartDate, pkStartdt, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(sEndDate, pkEnddt, "dd/MM/yyyy")
                                 sBillDate = dt.Rows(i)("Billdate")
                                 _genFun.ConvertToDate(sBillDate, dBillDate, "dd/MM/yyyy")
 
-                                If (rmdt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
+                                If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
                                     If (iCtr > iPackQty) Then
                                     Else
-                                        rmdt.Rows(s)("Qty") = 0
-                                        rmdt.AcceptChanges()
+                                        packDt.Rows(s)("Qty") = 0
+                                        packDt.AcceptChanges()
                                     End If
                                     bIsInclude = True
                                     Exit For
@@ -742,20 +741,20 @@ Partial Class IP_IpPackageBilling
                             Next
 
                         End If
-                        If sProCode = sProPk Or bIsInclude = True Then
-                            If sProCode = sProPk Then
+                        If sRowPkCode = sPkCode Or bIsInclude = True Then
+                            If sRowPkCode = sPkCode Then
                                 dr("Pkc_Color") = "Y"
                                 dTotAppAmt = dTotAppAmt + Val(dr("Net"))
                             End If
-                            dr("Pk_Code") = sProPk
+                            dr("Pk_Code") = sPkCode
                             dr("Pkc_Status") = "Y"
                             dr("Pkc_Enable") = "Y"
                             dTotBilAmt = dTotBilAmt + Val(dr("Net"))
                             bIsInclude = False
                         Else
-                            bIsPackDtlnew = False
+                            bIsAllIncluded = False
                             dr("Pkc_Color") = "N"
-                            dr("Pk_Code") = sProCode
+                            dr("Pk_Code") = sRowPkCode
                             dr("Pkc_Status") = "N"
                             dr("Pkc_Enable") = IIf(dr("Pk_Code") = "", "Y", "N")
                         End If
@@ -766,7 +765,7 @@ Partial Class IP_IpPackageBilling
                     rptVstDetl.DataSource = vstdt
                     rptVstDetl.DataBind()
 
-                    If bIsPackDtlnew = True Then
+                    If bIsAllIncluded = True Then
                         CType(rptVstDetl.Controls(0).FindControl("chkVstInclude"), HtmlInputCheckBox).Checked = True
                         CType(rptVstDetl.Controls(0).FindControl("chkNewVstInclude"), HtmlInputCheckBox).Checked = True
                     End If
@@ -776,7 +775,7 @@ Partial Class IP_IpPackageBilling
             iSlno = 0
             bIsSplit = False
             bIsInclude = False
-            bIsPackDtlnew = True
+            bIsAllIncluded = True
 
             'Bill
             If sMode = "" Or sMode = "BIL" Then
@@ -806,8 +805,8 @@ Partial Class IP_IpPackageBilling
                 _genFun.ConvertToDate(txtBilTo.Value, dtBilTo, "dd/MM/yyyy")
 
                 dt = dBilBllObj.GetPackageBillingDetails(hidIpno.Value, "BIL", dtBilFrom, dtBilTo)
-                rmdt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "BIL")
-                rmdt.Columns("Qty").ReadOnly = False
+                packDt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "BIL")
+                packDt.Columns("Qty").ReadOnly = False
 
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
@@ -824,15 +823,15 @@ Partial Class IP_IpPackageBilling
                         dr("Progroup") = dt.Rows(i)("Progroup")
                         dBillRate = Val(dt.Rows(i)("Rate"))
                         dBillDis = Val(dt.Rows(i)("Discount"))
-                        sProCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                        sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
 
-                        If (sProCode = "" Or sProCode = sProPk) And bIsPkInclude = True Then
+                        If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
 
-                            For s = 0 To rmdt.Rows.Count - 1
+                            For s = 0 To packDt.Rows.Count - 1
                                 ' A null package quantity counts as 0.
-                                iPackQty = IIf(IsDBNull(rmdt.Rows(s)("Qty")), 0, rmdt.Rows(s)("Qty"))
-                                sStartDate = rmdt.Rows(s)("St_Date")
-                                sEndDate = rmdt.Rows(s)("End_Date")
+                                iPackQty = IIf(IsDBNull(packDt.Rows(s)("Qty")), 0, packDt.Rows(s)("Qty"))
+                                sStartDate = packDt.Rows(s)("St_Date")
+                                sEndDate = packDt.Rows(s)("End_Date")
                                 _genFun.ConvertToDate(sStartDate, pkStartdt, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(sEndDate, pkEnddt, "dd/MM/yyyy")
                                 sBillDate = dt.Rows(i)("Billdate")
@@ -843,41 +842,41 @@ Partial Class IP_IpPackageBilling
                                 ' With them excluded, a row whose quantity is already 0 still
                                 ' matches.
                                 If bIsIncludeProc = True Then
-                                    If (rmdt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
+                                    If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
                                         If (iCtr > iPackQty) Then
                                             dr("Qty") = iCtr
-                                            rmdt.Rows(s)("Qty") = 0
+                                            packDt.Rows(s)("Qty") = 0
                                             iCtr = iCtr - iPackQty
-                                            rmdt.AcceptChanges()
+                                            packDt.AcceptChanges()
                                             bIsSplit = True
                                         ElseIf (iPackQty > iCtr) Then
                                             dr("Qty") = iCtr
-                                            rmdt.Rows(s)("Qty") = iPackQty - iCtr
-                                            rmdt.AcceptChanges()
+                                            packDt.Rows(s)("Qty") = iPackQty - iCtr
+                                            packDt.AcceptChanges()
                                         Else
                                             dr("Qty") = iCtr
-                                            rmdt.Rows(s)("Qty") = 0
-                                            rmdt.AcceptChanges()
+                                            packDt.Rows(s)("Qty") = 0
+                                            packDt.AcceptChanges()
                                         End If
                                         bIsInclude = True
                                         Exit For
                                     End If
                                 Else
-                                    If (rmdt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty >= 0 Then
+                                    If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty >= 0 Then
                                         If (iCtr > iPackQty) Then
                                             dr("Qty") = iCtr
-                                            rmdt.Rows(s)("Qty") = 0
+                                            packDt.Rows(s)("Qty") = 0
                                             iCtr = iCtr - iPackQty
-                                            rmdt.AcceptChanges()
+                                            packDt.AcceptChanges()
                                             bIsSplit = True
                                         ElseIf (iPackQty > iCtr) Then
                                             dr("Qty") = iCtr
-                                            rmdt.Rows(s)("Qty") = iPackQty - iCtr
-                                            rmdt.AcceptChanges()
+                                            packDt.Rows(s)("Qty") = iPackQty - iCtr
+                                            packDt.AcceptChanges()
                                         Else
                                             dr("Qty") = iCtr
-                                            rmdt.Rows(s)("Qty") = 0
-                                            rmdt.AcceptChanges()
+                                            packDt.Rows(s)("Qty") = 0
+                                            packDt.AcceptChanges()
                                         End If
                                         bIsInclude = True
                                         Exit For
@@ -899,35 +898,35 @@ Partial Class IP_IpPackageBilling
                         ' outside it. Unmatched rows are marked as this package and added to
                         ' dTotBilAmt. dTotAppAmt is not touched on this path.
                         If bIsIncludeProc = False And bIsPkInclude = True Then
-                            If ((sProCode = sProPk Or bIsInclude = True)) Then
-                                bIsPackDtlnew = False
+                            If ((sRowPkCode = sPkCode Or bIsInclude = True)) Then
+                                bIsAllIncluded = False
                                 dr("Pkc_Color") = "N"
-                                dr("Pk_Code") = sProCode
+                                dr("Pk_Code") = sRowPkCode
                                 dr("Pkc_Status") = "N"
                                 dr("Pkc_Enable") = IIf(dr("Pk_Code") = "", "Y", "N")
                                 bIsInclude = False
                             Else
                                 dr("Pkc_Color") = "Y"
-                                dr("Pk_Code") = sProPk
+                                dr("Pk_Code") = sPkCode
                                 dr("Pkc_Status") = "Y"
                                 dr("Pkc_Enable") = "Y"
                                 dTotBilAmt = dTotBilAmt + Val(dr("Net"))
                             End If
                         Else
-                            If (sProCode = sProPk Or bIsInclude = True) Then
-                                If sProCode = sProPk Then
+                            If (sRowPkCode = sPkCode Or bIsInclude = True) Then
+                                If sRowPkCode = sPkCode Then
                                     dr("Pkc_Color") = "Y"
                                     dTotAppAmt = dTotAppAmt + Val(dr("Net"))
                                 End If
-                                dr("Pk_Code") = sProPk
+                                dr("Pk_Code") = sPkCode
                                 dr("Pkc_Status") = "Y"
                                 dr("Pkc_Enable") = "Y"
                                 dTotBilAmt = dTotBilAmt + Val(dr("Net"))
                                 bIsInclude = False
                             Else
-                                bIsPackDtlnew = False
+                                bIsAllIncluded = False
                                 dr("Pkc_Color") = "N"
-                                dr("Pk_Code") = sProCode
+                                dr("Pk_Code") = sRowPkCode
                                 dr("Pkc_Status") = "N"
                                 dr("Pkc_Enable") = IIf(dr("Pk_Code") = "", "Y", "N")
                             End If
@@ -939,7 +938,7 @@ Partial Class IP_IpPackageBilling
                     rptBillDetl.DataSource = Billdt
                     rptBillDetl.DataBind()
 
-                    If bIsPackDtlnew = True Then
+                    If bIsAllIncluded = True Then
                         CType(rptBillDetl.Controls(0).FindControl("chkBillInclude"), HtmlInputCheckBox).Checked = True
                         CType(rptBillDetl.Controls(0).FindControl("chknewBillInclude"), HtmlInputCheckBox).Checked = True
                     End If
@@ -949,7 +948,7 @@ Partial Class IP_IpPackageBilling
             iSlno = 0
             bIsSplit = False
             bIsInclude = False
-            bIsPackDtlnew = True
+            bIsAllIncluded = True
 
 
             'PHB
@@ -984,8 +983,8 @@ Partial Class IP_IpPackageBilling
                 _genFun.ConvertToDate(txtPhbTo.Value, dtPhbTo, "dd/MM/yyyy")
 
                 dt = dBilBllObj.GetPackageBillingDetails(hidIpno.Value, "PHB", dtPhbFrom, dtPhbTo)
-                rmdt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "PHB")
-                rmdt.Columns("Qty").ReadOnly = False
+                packDt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "PHB")
+                packDt.Columns("Qty").ReadOnly = False
 
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
@@ -1010,13 +1009,13 @@ Partial Class IP_IpPackageBilling
                         dr("Net") = FormatNumber(Val(dt.Rows(i)("Net")), decCount, , , TriState.False)
                         dr("Phc_Name") = dt.Rows(i)("Phc_Name")
 
-                        sProCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
-                        If (sProCode = "" Or sProCode = sProPk) And bIsPkInclude = True Then
+                        sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                        If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
 
-                            For s = 0 To rmdt.Rows.Count - 1
-                                iPackQty = IIf(IsDBNull(rmdt.Rows(s)("Qty")), 0, rmdt.Rows(s)("Qty"))
-                                sStartDate = rmdt.Rows(s)("St_Date")
-                                sEndDate = rmdt.Rows(s)("End_Date")
+                            For s = 0 To packDt.Rows.Count - 1
+                                iPackQty = IIf(IsDBNull(packDt.Rows(s)("Qty")), 0, packDt.Rows(s)("Qty"))
+                                sStartDate = packDt.Rows(s)("St_Date")
+                                sEndDate = packDt.Rows(s)("End_Date")
                                 _genFun.ConvertToDate(sStartDate, pkStartdt, "dd/MM/yyyy")
                                 _genFun.ConvertToDate(sEndDate, pkEnddt, "dd/MM/yyyy")
                                 sBillDate = dt.Rows(i)("Billdate")
@@ -1024,22 +1023,22 @@ Partial Class IP_IpPackageBilling
 
                                 ' As for bills: with medicines included, a package row needs quantity left.
                                 ' With them excluded, a row whose quantity is already 0 still matches.
-                                If (rmdt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty >= IIf(bIsIncludeMed, 1, 0) Then
+                                If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty >= IIf(bIsIncludeMed, 1, 0) Then
 
                                     If (iCtr > iPackQty) Then
 
-                                        rmdt.Rows(s)("Qty") = 0
+                                        packDt.Rows(s)("Qty") = 0
                                         iCtr = iCtr - iPackQty
-                                        rmdt.AcceptChanges()
+                                        packDt.AcceptChanges()
                                         bIsSplit = True
                                     ElseIf (iPackQty > iCtr) Then
 
-                                        rmdt.Rows(s)("Qty") = iPackQty - iCtr
-                                        rmdt.AcceptChanges()
+                                        packDt.Rows(s)("Qty") = iPackQty - iCtr
+                                        packDt.AcceptChanges()
                                     Else
 
-                                        rmdt.Rows(s)("Qty") = 0
-                                        rmdt.AcceptChanges()
+                                        packDt.Rows(s)("Qty") = 0
+                                        packDt.AcceptChanges()
                                     End If
                                     bIsInclude = True
                                     Exit For
@@ -1053,39 +1052,39 @@ Partial Class IP_IpPackageBilling
                         ' medicines are excluded from the package.
                         If bIsIncludeMed = False And bIsPkInclude = True Then
 
-                            If sProCode = sProPk Or bIsInclude = True Then
+                            If sRowPkCode = sPkCode Or bIsInclude = True Then
 
-                                bIsPackDtlnew = False
+                                bIsAllIncluded = False
                                 dr("Pkc_Color") = "N"
-                                dr("Pk_Code") = sProCode
+                                dr("Pk_Code") = sRowPkCode
                                 dr("Pkc_Status") = "N"
                                 dr("Pkc_Enable") = IIf(dr("Pk_Code") = "", "Y", "N")
                                 bIsInclude = False
                             Else
                                 dr("Pkc_Color") = "Y"
-                                dr("Pk_Code") = sProPk
+                                dr("Pk_Code") = sPkCode
                                 dr("Pkc_Status") = "Y"
                                 dr("Pkc_Enable") = "Y"
                                 dTotBilAmt = dTotBilAmt + Val(dr("Net"))
                             End If
                         Else
 
-                            If (sProCode = sProPk Or bIsInclude = True) Then
+                            If (sRowPkCode = sPkCode Or bIsInclude = True) Then
 
-                                If sProCode = sProPk Then
+                                If sRowPkCode = sPkCode Then
                                     dr("Pkc_Color") = "Y"
                                     dTotAppAmt = dTotAppAmt + Val(dr("Net"))
                                 End If
 
-                                dr("Pk_Code") = sProPk
+                                dr("Pk_Code") = sPkCode
                                 dr("Pkc_Status") = "Y"
                                 dr("Pkc_Enable") = "Y"
                                 dTotBilAmt = dTotBilAmt + Val(dr("Net"))
                                 bIsInclude = False
                             Else
-                                bIsPackDtlnew = False
+                                bIsAllIncluded = False
                                 dr("Pkc_Color") = "N"
-                                dr("Pk_Code") = sProCode
+                                dr("Pk_Code") = sRowPkCode
                                 dr("Pkc_Status") = "N"
                                 dr("Pkc_Enable") = IIf(dr("Pk_Code") = "", "Y", "N")
 
@@ -1098,7 +1097,7 @@ Partial Class IP_IpPackageBilling
                     rptPhbDetl.DataSource = Phbdt
                     rptPhbDetl.DataBind()
 
-                    If bIsPackDtlnew = True Then
+                    If bIsAllIncluded = True Then
                         CType(rptPhbDetl.Controls(0).FindControl("chkPhbInclude"), HtmlInputCheckBox).Checked = True
                         CType(rptPhbDetl.Controls(0).FindControl("chkNewPhbInclude"), HtmlInputCheckBox).Checked = True
                     End If
@@ -1108,7 +1107,7 @@ Partial Class IP_IpPackageBilling
             iSlno = 0
             bIsSplit = False
             bIsInclude = False
-            bIsPackDtlnew = True
+            bIsAllIncluded = True
 
             'Sur
             If sMode = "" Then
@@ -1129,7 +1128,7 @@ Partial Class IP_IpPackageBilling
                 dt = dBilBllObj.GetPackageBillingDetails(hidIpno.Value, "SUR", Date.MinValue, Date.MinValue)
                 ' Qty is not made writable here because surgery matching never writes back to the
                 ' package table.
-                rmdt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "SUR")
+                packDt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "SUR")
 
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
@@ -1144,22 +1143,22 @@ Partial Class IP_IpPackageBilling
                             dr("Surgery") = dt.Rows(i)("Surgery")
                             dBillRate = Val(dt.Rows(i)("Gross"))
                             dBillDis = Val(dt.Rows(i)("Discount"))
-                            sProCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                            sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
 
-                            If (sProCode = "" Or sProCode = sProPk) And bIsPkInclude = True Then
-                                For s = 0 To rmdt.Rows.Count - 1
+                            If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
+                                For s = 0 To packDt.Rows.Count - 1
                                     ' Surgery matching ignores package quantity. iPackQty is fixed
                                     ' at 1, so the code and date range alone decide, and one
                                     ' package row can cover any number of surgeries.
                                     iPackQty = 1
-                                    sStartDate = rmdt.Rows(s)("St_Date")
-                                    sEndDate = rmdt.Rows(s)("End_Date")
+                                    sStartDate = packDt.Rows(s)("St_Date")
+                                    sEndDate = packDt.Rows(s)("End_Date")
                                     _genFun.ConvertToDate(sStartDate, pkStartdt, "dd/MM/yyyy")
                                     _genFun.ConvertToDate(sEndDate, pkEnddt, "dd/MM/yyyy")
                                     sBillDate = dt.Rows(i)("Billdate")
                                     _genFun.ConvertToDate(sBillDate, dBillDate, "dd/MM/yyyy")
 
-                                    If (rmdt.Rows(s)("Sr_Code") = dt.Rows(i)("Sr_Code")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
+                                    If (packDt.Rows(s)("Sr_Code") = dt.Rows(i)("Sr_Code")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
                                         bIsInclude = True
                                         Exit For
                                     End If
@@ -1169,20 +1168,20 @@ Partial Class IP_IpPackageBilling
                             dr("Discount") = FormatNumber(Val(dt.Rows(i)("Discount")), decCount, , , TriState.False)
                             dr("Net") = FormatNumber(Val(dt.Rows(i)("Net")), decCount, , , TriState.False)
 
-                            If sProCode = sProPk Or bIsInclude = True Then
-                                If sProCode = sProPk Then
+                            If sRowPkCode = sPkCode Or bIsInclude = True Then
+                                If sRowPkCode = sPkCode Then
                                     dr("Pkc_Color") = "Y"
                                     dTotAppAmt = dTotAppAmt + Val(dr("Net"))
                                 End If
-                                dr("Pk_Code") = sProPk
+                                dr("Pk_Code") = sPkCode
                                 dr("Pkc_Status") = "Y"
                                 dr("Pkc_Enable") = "Y"
                                 dTotBilAmt = dTotBilAmt + Val(dr("Net"))
                                 bIsInclude = False
                             Else
-                                bIsPackDtlnew = False
+                                bIsAllIncluded = False
                                 dr("Pkc_Color") = "N"
-                                dr("Pk_Code") = sProCode
+                                dr("Pk_Code") = sRowPkCode
                                 dr("Pkc_Status") = "N"
                                 dr("Pkc_Enable") = IIf(dr("Pk_Code") = "", "Y", "N")
                             End If
@@ -1199,7 +1198,7 @@ Partial Class IP_IpPackageBilling
                     rptSurDetl.DataSource = Surdt
                     rptSurDetl.DataBind()
 
-                    If bIsPackDtlnew = True Then
+                    If bIsAllIncluded = True Then
                         CType(rptSurDetl.Controls(0).FindControl("chkSurInclude"), HtmlInputCheckBox).Checked = True
                         CType(rptSurDetl.Controls(0).FindControl("chkNewSurInclude"), HtmlInputCheckBox).Checked = True
                     End If
