@@ -28,11 +28,11 @@ Partial Class IP_IpPackageBilling
         Dim dic As New Dictionary(Of String, String)
         Dim sbFR As New StringBuilder
         Dim packDt As New DataTable
-        Dim grpDt As String
+        Dim itemCode As String
 
-        Dim curGrpDt As String
-        Dim prevGrpDt As String
-        Dim grpSno As String
+        Dim curGroup As String
+        Dim prevGroup As String
+        Dim groupNo As String
         Dim gf As New GenFunction
 
         Dim sno As Integer = 1
@@ -52,19 +52,19 @@ Partial Class IP_IpPackageBilling
                     For index = 0 To packDt.Rows.Count - 1
 
                         ' for checking headers
-                        curGrpDt = IIf(packDt.Rows(index)("Type").ToString() <> "", packDt.Rows(index)("Type").ToString(), "")
+                        curGroup = packDt.Rows(index)("Type").ToString()
 
                         ' Rows must arrive grouped by Type, because a new table and header start
                         ' each time Type differs from the previous row. Rows of one group that are
                         ' split apart by another group produce a second table for the same group.
-                        If curGrpDt <> prevGrpDt Then
+                        If curGroup <> prevGroup Then
                             ' This closes the previous group's table before the next one opens.
                             sbFR.AppendLine("</tbody></table>")
                             ' The serial number restarts at 1 in each group's table.
                             sno = 1
-                            ' Each group name picks both the column layout and the grpSno branch
+                            ' Each group name picks both the column layout and the groupNo branch
                             ' that fills its rows. The two must match column for column.
-                            If curGrpDt = "Room Details" Then
+                            If curGroup = "Room Details" Then
                                 sbFR.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
                                 sbFR.AppendLine("<tr role='row'> <th class='TAL W2'>Sl#</th><th class='TAL W2'>Room Category</th><th class='TAL W2'>Room Type</th>")
                                 sbFR.AppendLine("<th class='TAL W2'>No of Days</th>")
@@ -77,11 +77,11 @@ Partial Class IP_IpPackageBilling
                                 sbFR.AppendLine("</thead><tbody>")
                                 ' The colspan covers the 4 base columns plus the 2 billed columns,
                                 ' so 6. Keep it in step if columns are added.
-                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='6'>" + curGrpDt + "</td></tr>")
-                                grpSno = 1
+                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='6'>" + curGroup + "</td></tr>")
+                                groupNo = 1
                             End If
 
-                            If curGrpDt = "Visit Details" Then
+                            If curGroup = "Visit Details" Then
                                 sbFR.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
                                 sbFR.AppendLine("<tr role='row'> <th class='TAL W2'>Sl#</th><th class='TAL W2'>Visit Type</th>")
                                 sbFR.AppendLine("<th class='TAL W2'>No of Visit</th>")
@@ -91,10 +91,10 @@ Partial Class IP_IpPackageBilling
                                 End If
                                 sbFR.AppendLine("</thead><tbody>")
                                 ' The colspan is 3 base columns plus 2 billed columns.
-                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='5'>" + curGrpDt + "</td></tr>")
-                                grpSno = 2
+                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='5'>" + curGroup + "</td></tr>")
+                                groupNo = 2
                             End If
-                            If curGrpDt = "Surgery Details" Then
+                            If curGroup = "Surgery Details" Then
                                 sbFR.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
                                 sbFR.AppendLine("<tr role='row'> <th class='TAL W2'>Sl#</th><th class='TAL W2'>Surgery Name</th>")
                                 sbFR.AppendLine("<th class='TAL W2'>Qty</th>")
@@ -103,10 +103,10 @@ Partial Class IP_IpPackageBilling
                                     sbFR.AppendLine("<th class='TAL W2'>Balanced Qty</th>")
                                 End If
                                 sbFR.AppendLine("</thead><tbody>")
-                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='5'>" + curGrpDt + "</td></tr>")
-                                grpSno = 3
+                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='5'>" + curGroup + "</td></tr>")
+                                groupNo = 3
                             End If
-                            If curGrpDt = "Service Details" Then
+                            If curGroup = "Service Details" Then
                                 sbFR.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
                                 sbFR.AppendLine("<tr role='row'> <th class='TAL W2'>Sl#</th><th class='TAL W2'>Procedure Name</th>")
                                 sbFR.AppendLine("<th class='TAL W2'>Qty</th>")
@@ -115,11 +115,11 @@ Partial Class IP_IpPackageBilling
                                     sbFR.AppendLine("<th class='TAL W2'>Balanced Qty</th>")
                                 End If
                                 sbFR.AppendLine("</thead><tbody>")
-                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='5'>" + curGrpDt + "</td></tr>")
-                                grpSno = 4
+                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='5'>" + curGroup + "</td></tr>")
+                                groupNo = 4
                             End If
 
-                            If curGrpDt = "Billing Details" Then
+                            If curGroup = "Billing Details" Then
                                 sbFR.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
                                 sbFR.AppendLine("<tr role='row'> <th class='TAL W2'>Sl#</th><th class='TAL W2'>Procedure Name</th>")
                                 sbFR.AppendLine("<th class='TAL W2'>Qty</th>")
@@ -131,11 +131,11 @@ Partial Class IP_IpPackageBilling
                                 sbFR.AppendLine("</thead><tbody>")
                                 ' The colspan is 4 base columns (Sl#, name, Qty, Include) plus 2
                                 ' billed columns.
-                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='6'>" + curGrpDt + "</td></tr>")
-                                grpSno = 5
+                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='6'>" + curGroup + "</td></tr>")
+                                groupNo = 5
                             End If
 
-                            If curGrpDt = "Pharmacy Details" Then
+                            If curGroup = "Pharmacy Details" Then
                                 sbFR.AppendLine("<table id='tblPack' border='0' cellspacing='0' cellpadding='4' class='CommonTable dataTable' style = 'margin-left: 0px; width:100%;'><thead> ")
                                 sbFR.AppendLine("<tr role='row'> <th class='TAL W2'>Sl#</th><th class='TAL W2'>Item Name</th>")
                                 sbFR.AppendLine("<th class='TAL W2'>Qty</th><th class='TAL W2'>Loose</th>")
@@ -147,17 +147,17 @@ Partial Class IP_IpPackageBilling
                                 sbFR.AppendLine("</thead><tbody>")
                                 ' The colspan is 5 base columns (Sl#, name, Qty, Loose, Include)
                                 ' plus 2 billed columns.
-                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='7'>" + curGrpDt + "</td></tr>")
-                                grpSno = 6
+                                sbFR.AppendLine("<tr><td class='TAL W2' colspan='7'>" + curGroup + "</td></tr>")
+                                groupNo = 6
                             End If
 
                         End If
                         ' pd_code identifies the package item whose billed quantity is looked up
                         ' for this IP number.
-                        grpDt = IIf(packDt.Rows(index)("pd_code").ToString() <> "", packDt.Rows(index)("pd_code").ToString(), "")
+                        itemCode = packDt.Rows(index)("pd_code").ToString()
 
                         '-----------------------room--------------------------------------------------------------------------------------
-                        If grpSno = 1 Then
+                        If groupNo = 1 Then
 
                             Dim roomDt As New DataTable
                             Dim roomQty As Integer = 0
@@ -173,7 +173,7 @@ Partial Class IP_IpPackageBilling
 
                             ' "ROM" selects room billing. Each group passes its own code: VST,
                             ' SUR, SVR, BIL or PHB.
-                            roomDt = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "ROM", grpDt)
+                            roomDt = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "ROM", itemCode)
 
                             ' Only the first row of the billing lookup is read. With no row,
                             ' nothing has been billed and the whole allowance is shown as balance.
@@ -219,7 +219,7 @@ Partial Class IP_IpPackageBilling
                             End If
                             sbFR.AppendLine("</tr>")
 
-                        ElseIf grpSno = 2 Or grpSno = 3 Or grpSno = 4 Then
+                        ElseIf groupNo = 2 Or groupNo = 3 Or groupNo = 4 Then
 
                             Dim vstSurSerDt As New DataTable
                             Dim vstQty As Integer = 0
@@ -232,9 +232,9 @@ Partial Class IP_IpPackageBilling
 
                             ' Visit, surgery and service rows share one layout. They differ only
                             ' in the billing type code sent to the lookup.
-                            If grpSno = 2 Then
+                            If groupNo = 2 Then
 
-                                vstSurSerDt = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "VST", grpDt)
+                                vstSurSerDt = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "VST", itemCode)
 
                                 If vstSurSerDt.Rows.Count > 0 Then
                                     If vstSurSerDt.Rows(0)("Qty") > 0 Then
@@ -257,11 +257,11 @@ Partial Class IP_IpPackageBilling
 
                                 End If
 
-                            ElseIf grpSno = 3 Then
+                            ElseIf groupNo = 3 Then
 
                                 Dim vstSurSerDtNew As New DataTable
 
-                                vstSurSerDtNew = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "SUR", grpDt)
+                                vstSurSerDtNew = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "SUR", itemCode)
 
                                 If vstSurSerDtNew.Rows.Count > 0 Then
                                     If vstSurSerDtNew.Rows(0)("Qty") > 0 Then
@@ -288,7 +288,7 @@ Partial Class IP_IpPackageBilling
 
                                 Dim vstSurSerDtNew As New DataTable
 
-                                vstSurSerDtNew = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "SVR", grpDt)
+                                vstSurSerDtNew = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "SVR", itemCode)
 
                                 If vstSurSerDtNew.Rows.Count > 0 Then
                                     If vstSurSerDtNew.Rows(0)("Qty") > 0 Then
@@ -325,7 +325,7 @@ Partial Class IP_IpPackageBilling
                             End If
                             sbFR.AppendLine("</tr>")
 
-                        ElseIf grpSno = 5 Then
+                        ElseIf groupNo = 5 Then
 
                             Dim billDt As New DataTable
                             Dim billQty As Integer = 0
@@ -337,7 +337,7 @@ Partial Class IP_IpPackageBilling
                                 billQty = packDt.Rows(index)("Qty")
                             End If
 
-                            billDt = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "BIL", grpDt)
+                            billDt = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "BIL", itemCode)
 
                             If billDt.Rows.Count > 0 Then
                                 If billDt.Rows(0)("Qty") > 0 Then
@@ -374,7 +374,7 @@ Partial Class IP_IpPackageBilling
                             End If
                             sbFR.AppendLine("</tr>")
 
-                        ElseIf grpSno = 6 Then
+                        ElseIf groupNo = 6 Then
 
                             Dim phBillDt As New DataTable
                             Dim phBillQty As Integer = 0
@@ -385,7 +385,7 @@ Partial Class IP_IpPackageBilling
                                 phBillQty = packDt.Rows(index)("Qty")
                             End If
 
-                            phBillDt = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "PHB", grpDt)
+                            phBillDt = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "PHB", itemCode)
 
                             If phBillDt.Rows.Count > 0 Then
                                 If phBillDt.Rows(0)("Qty") > 0 Then
@@ -431,7 +431,7 @@ Partial Class IP_IpPackageBilling
                         ' This runs after the row is written, so the next row is compared against
                         ' this row's group. Moving it above the header check would stop new group
                         ' tables from ever starting.
-                        prevGrpDt = curGrpDt
+                        prevGroup = curGroup
                     Next
                     ' This closes the last group's table, since no later group change will close
                     ' it.
