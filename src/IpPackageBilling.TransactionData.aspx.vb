@@ -42,7 +42,7 @@ Partial Class IP_IpPackageBilling
             Dim hlfdayrent As String
             Dim graceHour As String
             Dim packagemode As String
-            Dim baseHour As String
+            Dim baseTime As String
             Dim rentAmount As String
             Dim rentDays As String
             Dim roomRentBaseHr As String
@@ -152,7 +152,7 @@ Partial Class IP_IpPackageBilling
                 ' dtAdmission and dtToday are used only for the same-day minimum-charge test further down.
                 _genFun.ConvertToDate(txtAdmissionDate.Value, dtAdmission, "dd/MM/yyyy")
                 _genFun.ConvertToDate(Date.Now.Date, dtToday, "dd/MM/yyyy")
-                dt = dBilBllObj.GetPatientRommRentDetails("", "", hidIpno.Value, Session("HoCode").ToString, Date.Now.Date, "")
+                dt = dBilBllObj.GetPatientRoomRentDetails("", "", hidIpno.Value, Session("HoCode").ToString, Date.Now.Date, "")
                 packDt = dBilBllObj.GetPackageMasterDetails(hidPkcode.Value, hidIpno.Value, "ROM")
                 ' Qty is made writable because the matching loops below write the remaining
                 ' package quantity back into it.
@@ -192,14 +192,14 @@ Partial Class IP_IpPackageBilling
                                     discountamount += (decGroupAmnt * CDec(dtRomdiscount.Rows(j)("rdn_discountper").ToString)) / 100
                                 Next
                             End If
-                            baseHour = ApproximateBLLObj.GetRommRentBaseHour()
-                            If baseHour = "" Then baseHour = "0"
+                            baseTime = ApproximateBLLObj.GetRoomRentBaseTime()
+                            If baseTime = "" Then baseTime = "0"
                             _genFun.ConvertToDate(dr("Rmd_Occupdate"), dtOccup, "dd/MM/yyyy hh:mm:ss tt")
                             _genFun.ConvertToDate(dr("Rmd_Relesedate"), dtReleaseTime, "dd/MM/yyyy hh:mm:ss tt")
 
-                            rentAmount = dBilBllObj.GetPatientRommRentAmount(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
+                            rentAmount = dBilBllObj.GetPatientRoomRentAmount(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
 
-                            rentDays = dBilBllObj.GetPatientRommRentDays(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
+                            rentDays = dBilBllObj.GetPatientRoomRentDays(dt.Rows(i)("RM_SLNO").ToString, dt.Rows(i)("RMC_OCCUPBY").ToString, hidIpno.Value, Session("HoCode").ToString)
                             roomRentBaseHr = ApproximateBLLObj.GetRoomRentBaseHr().ToString
 
                             bedHalfDay = dBilBllObj.GetIsHalfDayFromBed(dt.Rows(i)("BD_CODE").ToString)
@@ -237,10 +237,10 @@ Partial Class IP_IpPackageBilling
                             End If
 
                             ' An open occupancy has no release date, so the end of the stay is
-                            ' taken from the room-rent base-hour setting.
+                            ' taken from the room-rent base time.
                             If IsDBNull(dt.Rows(i)("RMD_RELESEDATE")) Then
-                                dtReleaseTime = CDate(ApproximateBLLObj.GetRommRentBaseHour)
-                                If (baseHour <> "") Then _genFun.ConvertToDate(baseHour, dtReleaseTime, "dd/MM/yyyy hh:mm:ss tt")
+                                dtReleaseTime = CDate(ApproximateBLLObj.GetRoomRentBaseTime)
+                                If (baseTime <> "") Then _genFun.ConvertToDate(baseTime, dtReleaseTime, "dd/MM/yyyy hh:mm:ss tt")
                             End If
 
                             Dim extraHours As Double
@@ -280,7 +280,7 @@ Partial Class IP_IpPackageBilling
                             Dim quote As String = "'"
                             dtRentCategories = ApproximateBLLObj.GetCategoryForRoomRentForSummary(hidIpno.Value, Session("HoCode").ToString, quote & dt.Rows(i)("RM_SLNO").ToString & quote, dt.Rows(i)("RMC_OCCUPBY").ToString, Date.MinValue, Date.MinValue)
                             ' When category rows exist, their summed rdn_amount replaces the rent
-                            ' from GetPatientRommRentAmount for this pass.
+                            ' from GetPatientRoomRentAmount for this pass.
                             If dtRentCategories.Rows.Count > 0 Then
                                 For j As Integer = 0 To dtRentCategories.Rows.Count - 1
                                     categoryRent += CDbl(dtRentCategories.Rows(j)("rdn_amount").ToString)

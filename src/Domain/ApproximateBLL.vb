@@ -14,7 +14,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>
         ''' The date and time, as dd/MM/yyyy hh:mm:ss tt, up to which an open stay is charged: now.
         ''' </summary>
-        Public Function GetRommRentBaseHour() As String
+        Public Function GetRoomRentBaseTime() As String
             Return New GenFunction().GetDateString(Date.Now, "dd/MM/yyyy hh:mm:ss tt")
         End Function
 

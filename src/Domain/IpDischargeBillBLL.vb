@@ -66,7 +66,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>
         ''' The stay's room occupancies begun by the given date; an open one has no release date.
         ''' </summary>
-        Public Function GetPatientRommRentDetails(ByVal bedCode As String, ByVal roomType As String, ByVal ipNo As String, ByVal hospitalCode As String, ByVal uptoDate As Date, ByVal packageCode As String) As DataTable
+        Public Function GetPatientRoomRentDetails(ByVal bedCode As String, ByVal roomType As String, ByVal ipNo As String, ByVal hospitalCode As String, ByVal uptoDate As Date, ByVal packageCode As String) As DataTable
             Return GetTable("SELECT o.rm_slno, b.bdc_no, r.rtc_desc, o.rmc_occupby, to_char(o.rmd_occupdate, " & RoomDate & ") AS rmd_occupdate, " &
                             "to_char(o.rmd_relesedate, " & RoomDate & ") AS rmd_relesedate, o.patienttype, o.rmc_rtcode, o.rmc_split, o.rmc_relesetype, " &
                             "o.bd_code, o.pk_code FROM room_occupancy o JOIN bed b ON b.bd_code = o.bd_code JOIN room_type r ON r.rt_code = o.rmc_rtcode " &
@@ -93,17 +93,17 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>
         ''' The day's rent of the occupancy's room type; "" when there is no such occupancy.
         ''' </summary>
-        Public Function GetPatientRommRentAmount(ByVal roomSlno As String, ByVal occupiedBy As String, ByVal ipNo As String, ByVal hospitalCode As String) As String
+        Public Function GetPatientRoomRentAmount(ByVal roomSlno As String, ByVal occupiedBy As String, ByVal ipNo As String, ByVal hospitalCode As String) As String
             Return GetText("SELECT r.rtn_rent FROM room_occupancy o JOIN room_type r ON r.rt_code = o.rmc_rtcode JOIN ip_admission a ON a.ipd_ipno = o.ipd_ipno " &
                            "WHERE o.rm_slno = @p0::int AND o.rmc_occupby = @p1 AND o.ipd_ipno = @p2 AND a.ho_code = @p3", roomSlno, occupiedBy, ipNo, hospitalCode)
         End Function
 
         ''' <summary>
-        ''' The calendar days of the occupancy, an open one counted up to the room-rent base hour.
+        ''' The calendar days of the occupancy, an open one counted up to the room-rent base time.
         ''' </summary>
-        Public Function GetPatientRommRentDays(ByVal roomSlno As String, ByVal occupiedBy As String, ByVal ipNo As String, ByVal hospitalCode As String) As String
+        Public Function GetPatientRoomRentDays(ByVal roomSlno As String, ByVal occupiedBy As String, ByVal ipNo As String, ByVal hospitalCode As String) As String
             Dim upto As Date
-            Call New GenFunction().ConvertToDate(New ApproximateBLL().GetRommRentBaseHour(), upto, "dd/MM/yyyy hh:mm:ss tt")
+            Call New GenFunction().ConvertToDate(New ApproximateBLL().GetRoomRentBaseTime(), upto, "dd/MM/yyyy hh:mm:ss tt")
             Return GetText("SELECT COALESCE(o.rmd_relesedate, @p4)::date - o.rmd_occupdate::date FROM room_occupancy o JOIN ip_admission a ON a.ipd_ipno = o.ipd_ipno " &
                            "WHERE o.rm_slno = @p0::int AND o.rmc_occupby = @p1 AND o.ipd_ipno = @p2 AND a.ho_code = @p3", roomSlno, occupiedBy, ipNo, hospitalCode, upto)
         End Function
