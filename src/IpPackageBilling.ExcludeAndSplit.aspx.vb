@@ -5,9 +5,6 @@ Imports System.Web.UI.WebControls
 Partial Class IP_IpPackageBilling
     Inherits System.Web.UI.Page
 
-#Region "Page property"
-
-#End Region
     ''' <summary>
     ''' Hides the ticked rows in all six repeaters while chkExludedItem is checked, and shows every
     ''' row again when it is not. Nothing changes if no package is named.
