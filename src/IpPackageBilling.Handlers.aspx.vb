@@ -17,14 +17,13 @@ Partial Class IP_IpPackageBilling
 
         objMRDPatientLinkingBLL = New MRDPatientLinkingBLL()
         Dim errormsg As String = ""
-        Dim ObjCommon As New GenFunction
         Try
             objPatientStatuses = objMRDPatientLinkingBLL.CheckPatientMessage(PatientNo)
             If objPatientStatuses.Rows.Count > 0 Then
                 errormsg = objPatientStatuses.Rows(0).Item("DESCR").ToString()
 
                 If errormsg <> "" Then
-                    ObjCommon.RunScript(Me, "ShowError('Warning() ','" & HttpUtility.JavaScriptStringEncode(errormsg) & "');", False)
+                    _genFun.RunScript(Me, "ShowError('Warning() ','" & HttpUtility.JavaScriptStringEncode(errormsg) & "');", False)
                     txtPatientID.Value = ""
                     txtPatientID.Focus()
                     ClearData()
@@ -35,7 +34,7 @@ Partial Class IP_IpPackageBilling
             End If
             Return True
         Catch ex As Exception
-            ObjCommon.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message() & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl(), ex, "", "")
+            _genFun.AddToLogFile("Method : " & MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message() & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl(), ex, "", "")
             Return False
         End Try
     End Function
