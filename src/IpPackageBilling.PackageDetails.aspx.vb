@@ -27,7 +27,7 @@ Partial Class IP_IpPackageBilling
     Public Shared Function GetPackageDetails(paramData As Dictionary(Of String, String)) As Dictionary(Of String, String)
         Dim dic As New Dictionary(Of String, String)
         Dim sbFR As New StringBuilder
-        Dim packDt As New DataTable
+        Dim packDt As DataTable
         Dim itemCode As String
 
         Dim curGroup As String
@@ -159,7 +159,7 @@ Partial Class IP_IpPackageBilling
                         '-----------------------room--------------------------------------------------------------------------------------
                         If groupNo = 1 Then
 
-                            Dim roomDt As New DataTable
+                            Dim roomDt As DataTable
                             Dim roomQty As Integer = 0
                             Dim billedQty As Integer
                             Dim balanceQty As Integer
@@ -221,7 +221,7 @@ Partial Class IP_IpPackageBilling
 
                         ElseIf groupNo = 2 Or groupNo = 3 Or groupNo = 4 Then
 
-                            Dim vstSurSerDt As New DataTable
+                            Dim vstSurSerDt As DataTable
                             Dim vstQty As Integer = 0
                             Dim billedQty As Integer
                             Dim balanceQty As Integer
@@ -259,7 +259,7 @@ Partial Class IP_IpPackageBilling
 
                             ElseIf groupNo = 3 Then
 
-                                Dim vstSurSerDtNew As New DataTable
+                                Dim vstSurSerDtNew As DataTable
 
                                 vstSurSerDtNew = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "SUR", itemCode)
 
@@ -286,7 +286,7 @@ Partial Class IP_IpPackageBilling
 
                             Else
 
-                                Dim vstSurSerDtNew As New DataTable
+                                Dim vstSurSerDtNew As DataTable
 
                                 vstSurSerDtNew = ipDischargeBillObj.GetPackageBillDetails(paramData("pkCode").ToString(), paramData("IpNo").ToString, "SVR", itemCode)
 
@@ -327,7 +327,7 @@ Partial Class IP_IpPackageBilling
 
                         ElseIf groupNo = 5 Then
 
-                            Dim billDt As New DataTable
+                            Dim billDt As DataTable
                             Dim billQty As Integer = 0
                             Dim billedQty As Integer
                             Dim balanceQty As Integer
@@ -376,7 +376,7 @@ Partial Class IP_IpPackageBilling
 
                         ElseIf groupNo = 6 Then
 
-                            Dim phBillDt As New DataTable
+                            Dim phBillDt As DataTable
                             Dim phBillQty As Integer = 0
                             Dim billedQty As Integer
                             Dim balanceQty As Integer

@@ -22,8 +22,8 @@ Partial Class IP_IpPackageBilling
         Try
             Dim dBilBllObj As New Cylaza.Mediware.CAS.Domain.IpDischargeBillBLL
             Dim ApproximateBLLObj As New Cylaza.Mediware.CAS.Domain.ApproximateBLL
-            Dim dt As New DataTable
-            Dim packDt As New DataTable
+            Dim dt As DataTable
+            Dim packDt As DataTable
             Dim dr As DataRow
             Dim dtAdmission As Date
             Dim dtToday As Date
@@ -108,7 +108,7 @@ Partial Class IP_IpPackageBilling
             'roomrent
             If sMode = "" Then
                 Dim roomdt As New DataTable
-                Dim dtparam As New DataTable
+                Dim dtparam As DataTable
 
                 ' Half-day rent, grace hours and package mode default to "N", 2 and "O" when the
                 ' column is null. With no parameter row they stay Nothing, which does not equal
@@ -120,7 +120,7 @@ Partial Class IP_IpPackageBilling
                     packagemode = IIf(IsDBNull(dtparam.Rows(0)("Ipc_Packagemode")), "O", dtparam.Rows(0)("Ipc_Packagemode"))
                 End If
 
-                Dim dtRomdiscount As New DataTable
+                Dim dtRomdiscount As DataTable
                 Dim decGroupAmnt As Decimal = 0
                 Dim tot As Decimal = 0
                 Dim rowTax As Double = 0.0

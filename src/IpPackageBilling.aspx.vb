@@ -154,7 +154,7 @@ Partial Public Class IP_IpPackageBilling
     ''' </summary>
     Public Sub LoadPatientInfo()
         Try
-            Dim dtPatDetails As New DataTable
+            Dim dtPatDetails As DataTable
             Dim objDisBill As New IpDischargeBillBLL
             Dim objBill As New BillingBLL
             Dim patNo As String = txtPatientID.Value
