@@ -183,17 +183,17 @@ Partial Public Class IP_IpPackageBilling
                     End If
                     'Check Package Status ends here
 
-                    txtSalutation.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Salutn").ToString()), "", dtPatDetails.Rows(0)("Salutn").ToString())
+                    txtSalutation.Value = dtPatDetails.Rows(0)("Salutn").ToString()
                     ' The name is shown in proper case, e.g. "ABC DEF" becomes "Abc Def".
                     txtName.Value = StrConv(dtPatDetails.Rows(0)("Ptc_Ptname").ToString(), vbProperCase)
-                    txtAddress1.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Ptc_Loadd1").ToString()), "", dtPatDetails.Rows(0)("Ptc_Loadd1").ToString())
-                    txtAddress2.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Ptc_Loadd2").ToString()), "", dtPatDetails.Rows(0)("Ptc_Loadd2").ToString())
-                    txtAddress3.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Ptc_Loadd3").ToString()), "", dtPatDetails.Rows(0)("Ptc_Loadd3").ToString())
-                    txtAddress4.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Ptc_Loadd4").ToString()), "", dtPatDetails.Rows(0)("Ptc_Loadd4").ToString())
-                    txtAge.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Age").ToString()), "", dtPatDetails.Rows(0)("Age").ToString())
-                    txtBed.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Bedno").ToString()), "", dtPatDetails.Rows(0)("Bedno").ToString())
-                    txtDocAdmitted.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Docname").ToString()), "", dtPatDetails.Rows(0)("Docname").ToString())
-                    txtRoomCategory.Value = IIf(IsDBNull(dtPatDetails.Rows(0)("Rmcatg").ToString()), "", dtPatDetails.Rows(0)("Rmcatg").ToString())
+                    txtAddress1.Value = dtPatDetails.Rows(0)("Ptc_Loadd1").ToString()
+                    txtAddress2.Value = dtPatDetails.Rows(0)("Ptc_Loadd2").ToString()
+                    txtAddress3.Value = dtPatDetails.Rows(0)("Ptc_Loadd3").ToString()
+                    txtAddress4.Value = dtPatDetails.Rows(0)("Ptc_Loadd4").ToString()
+                    txtAge.Value = dtPatDetails.Rows(0)("Age").ToString()
+                    txtBed.Value = dtPatDetails.Rows(0)("Bedno").ToString()
+                    txtDocAdmitted.Value = dtPatDetails.Rows(0)("Docname").ToString()
+                    txtRoomCategory.Value = dtPatDetails.Rows(0)("Rmcatg").ToString()
                     ' DBNull.ToString() gives "", so this test keeps CDate from being called on a
                     ' null admission date.
                     If dtPatDetails.Rows(0)("Ipd_Date").ToString() = "" Then
