@@ -299,7 +299,7 @@ Partial Class IP_IpPackageBilling
 
                             categoryRent = 0
 
-                            sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                            sRowPkCode = IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code"))
                             ' A room row can draw on the package only when it carries no package
                             ' or this package, matching is on, and the package has room entries.
                             If ((sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True And packDt.Rows.Count > 0) Then
@@ -594,7 +594,7 @@ Partial Class IP_IpPackageBilling
                         dr("Qty") = iCtr
                         dBillRate = Val(dt.Rows(i)("Rate"))
                         dBillDis = Val(dt.Rows(i)("Discount"))
-                        sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                        sRowPkCode = IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code"))
 
                         If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
 
@@ -716,7 +716,7 @@ Partial Class IP_IpPackageBilling
                         dr("Net") = FormatNumber(Val(dt.Rows(i)("Net")), decCount, , , TriState.False)
 
 
-                        sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                        sRowPkCode = IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code"))
                         If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
 
                             For s = 0 To packDt.Rows.Count - 1
@@ -823,7 +823,7 @@ Partial Class IP_IpPackageBilling
                         dr("Progroup") = dt.Rows(i)("Progroup")
                         dBillRate = Val(dt.Rows(i)("Rate"))
                         dBillDis = Val(dt.Rows(i)("Discount"))
-                        sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                        sRowPkCode = IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code"))
 
                         If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
 
@@ -1009,7 +1009,7 @@ Partial Class IP_IpPackageBilling
                         dr("Net") = FormatNumber(Val(dt.Rows(i)("Net")), decCount, , , TriState.False)
                         dr("Phc_Name") = dt.Rows(i)("Phc_Name")
 
-                        sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                        sRowPkCode = IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code"))
                         If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
 
                             For s = 0 To packDt.Rows.Count - 1
@@ -1143,7 +1143,7 @@ Partial Class IP_IpPackageBilling
                             dr("Surgery") = dt.Rows(i)("Surgery")
                             dBillRate = Val(dt.Rows(i)("Gross"))
                             dBillDis = Val(dt.Rows(i)("Discount"))
-                            sRowPkCode = (IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code")))
+                            sRowPkCode = IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code"))
 
                             If (sRowPkCode = "" Or sRowPkCode = sPkCode) And bIsPkInclude = True Then
                                 For s = 0 To packDt.Rows.Count - 1
