@@ -36,7 +36,7 @@ Partial Class IP_IpPackageBilling
             Dim dBillRate As Double
             Dim dBillDis As Double
             Dim iPackQty As Integer
-            Dim iCtr As Integer
+            Dim iQty As Integer
             Dim iDaysLeft As Integer
             Dim i As Integer
             Dim hlfdayrent As String
@@ -309,43 +309,43 @@ Partial Class IP_IpPackageBilling
                                     ' the day limit is the user's day count instead of the package
                                     ' quantity.
                                     If sSplit = "Y" And dr("Rm_Slno") = hidSelRmslno.Value And dr("Occupby") = hidSelOccupby.Value Then
-                                        iCtr = Val(hidSelDays.Value)
+                                        iQty = Val(hidSelDays.Value)
                                     Else
-                                        iCtr = packDt.Rows(s)("Qty")
+                                        iQty = packDt.Rows(s)("Qty")
                                     End If
 
                                     ' Only the picked room and occupant are matched. Every other
                                     ' row keeps its days and stays outside the package unless it
                                     ' already carries this package code.
                                     If dr("Rm_Slno") = hidSelRmslno.Value And dr("Occupby") = hidSelOccupby.Value Then
-                                        If (packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Or sSplit = "Y") And iCtr > 0 Then
+                                        If (packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Or sSplit = "Y") And iQty > 0 Then
                                             ' Example: a 5-day stay with a limit of 3. When the
                                             ' room type matches, this row gets 3 days and the
                                             ' package quantity drops by 3 on the first pass. The
                                             ' row ends 2 days before release, iDaysLeft becomes 2, and
                                             ' bIsSplit adds a second row for the last 2 days.
-                                            If iDaysLeft > iCtr Then
-                                                dr("Days") = iCtr
+                                            If iDaysLeft > iQty Then
+                                                dr("Days") = iQty
                                                 If packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
                                                     If sSplit <> "Y" Then
                                                         packDt.Rows(s)("Qty") = 0
                                                         packDt.AcceptChanges()
                                                     Else
-                                                        packDt.Rows(s)("Qty") = packDt.Rows(s)("Qty") - iCtr
+                                                        packDt.Rows(s)("Qty") = packDt.Rows(s)("Qty") - iQty
                                                         packDt.AcceptChanges()
                                                     End If
                                                 End If
-                                                iDaysLeft = iDaysLeft - iCtr
+                                                iDaysLeft = iDaysLeft - iQty
                                                 dr("Rmd_Occupdate") = dt.Rows(i)("Rmd_Occupdate").ToString
                                                 dr("Rmd_Relesedate") = _genFun.GetDateString(dtReleaseTime.AddDays(-iDaysLeft), "dd/MM/yyyy hh:mm:ss tt")
                                                 dr("Releasetype") = "T"
                                                 dr("Addrow") = "E"
                                                 dr("Rmc_Split") = IIf(sSplit = "Y", "Y", "N")
                                                 bIsSplit = True
-                                            ElseIf iCtr > iDaysLeft Then
+                                            ElseIf iQty > iDaysLeft Then
                                                 dr("Days") = iDaysLeft
                                                 If packDt.Rows(s)("Rt_Code") = dt.Rows(i)("Rmc_Rtcode") Then
-                                                    packDt.Rows(s)("Qty") = iCtr - iDaysLeft
+                                                    packDt.Rows(s)("Qty") = iQty - iDaysLeft
                                                     packDt.AcceptChanges()
                                                 End If
                                             Else
@@ -374,18 +374,18 @@ Partial Class IP_IpPackageBilling
                                 ' split by the user's day count. Other rows use their own day
                                 ' count, which never splits them.
                                 If sSplit = "Y" And dr("Rm_Slno") = hidSelRmslno.Value And dr("Occupby") = hidSelOccupby.Value Then
-                                    iCtr = Val(hidSelDays.Value)
+                                    iQty = Val(hidSelDays.Value)
                                 Else
-                                    iCtr = iDaysLeft
+                                    iQty = iDaysLeft
                                 End If
 
-                                If sSplit = "Y" And iCtr > 0 Then
-                                    If iDaysLeft > iCtr Then
-                                        dr("Days") = iCtr
+                                If sSplit = "Y" And iQty > 0 Then
+                                    If iDaysLeft > iQty Then
+                                        dr("Days") = iQty
                                         If sSplit <> "Y" Then
                                             iDaysLeft = 0
                                         Else
-                                            iDaysLeft = iDaysLeft - iCtr
+                                            iDaysLeft = iDaysLeft - iQty
                                         End If
 
                                         dr("Rmd_Occupdate") = dt.Rows(i)("Rmd_Occupdate").ToString
@@ -394,9 +394,9 @@ Partial Class IP_IpPackageBilling
                                         dr("Addrow") = "E"
                                         dr("Rmc_Split") = IIf(sSplit = "Y", "Y", "N")
                                         bIsSplit = True
-                                    ElseIf iCtr > iDaysLeft Then
+                                    ElseIf iQty > iDaysLeft Then
                                         dr("Days") = iDaysLeft
-                                        iDaysLeft = iCtr - iDaysLeft
+                                        iDaysLeft = iQty - iDaysLeft
                                         packDt.AcceptChanges()
                                     Else
                                         dr("Days") = iDaysLeft
@@ -582,7 +582,7 @@ Partial Class IP_IpPackageBilling
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
                         dr = svcdt.NewRow
-                        iCtr = Val(dt.Rows(i)("Qty"))
+                        iQty = Val(dt.Rows(i)("Qty"))
                         dr("Slno") = iSlno + 1
                         dr("BillDate") = dt.Rows(i)("Billdate")
                         dr("BillNo") = dt.Rows(i)("Billno")
@@ -591,7 +591,7 @@ Partial Class IP_IpPackageBilling
                         dr("Item") = dt.Rows(i)("Item")
                         dr("Category") = dt.Rows(i)("Category")
                         dr("Progroup") = dt.Rows(i)("Progroup")
-                        dr("Qty") = iCtr
+                        dr("Qty") = iQty
                         dBillRate = Val(dt.Rows(i)("Rate"))
                         dBillDis = Val(dt.Rows(i)("Discount"))
                         sRowPkCode = IIf(IsDBNull(dt.Rows(i)("Pk_Code")), "", dt.Rows(i)("Pk_Code"))
@@ -613,19 +613,19 @@ Partial Class IP_IpPackageBilling
                                 If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
                                     ' The row keeps its full quantity and is included; only the
                                     ' package's remaining quantity is capped at 0.
-                                    If (iCtr > iPackQty) Then
-                                        dr("Qty") = iCtr
+                                    If (iQty > iPackQty) Then
+                                        dr("Qty") = iQty
                                         packDt.Rows(s)("Qty") = 0
 
-                                        iCtr = iCtr - iPackQty
+                                        iQty = iQty - iPackQty
                                         packDt.AcceptChanges()
                                         bIsSplit = True
-                                    ElseIf (iPackQty > iCtr) Then
-                                        dr("Qty") = iCtr
-                                        packDt.Rows(s)("Qty") = iPackQty - iCtr
+                                    ElseIf (iPackQty > iQty) Then
+                                        dr("Qty") = iQty
+                                        packDt.Rows(s)("Qty") = iPackQty - iQty
                                         packDt.AcceptChanges()
                                     Else
-                                        dr("Qty") = iCtr
+                                        dr("Qty") = iQty
                                         packDt.Rows(s)("Qty") = 0
                                         packDt.AcceptChanges()
                                     End If
@@ -705,7 +705,7 @@ Partial Class IP_IpPackageBilling
 
                     For i = 0 To dt.Rows.Count - 1
                         dr = vstdt.NewRow
-                        iCtr = Val(dt.Rows(i)("Qty"))
+                        iQty = Val(dt.Rows(i)("Qty"))
                         dr("Slno") = i + 1
                         dr("BillDate") = dt.Rows(i)("Billdate")
                         dr("Billslno") = dt.Rows(i)("Billslno")
@@ -729,7 +729,7 @@ Partial Class IP_IpPackageBilling
                                 _genFun.ConvertToDate(sBillDate, dBillDate, "dd/MM/yyyy")
 
                                 If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
-                                    If (iCtr > iPackQty) Then
+                                    If (iQty > iPackQty) Then
                                     Else
                                         packDt.Rows(s)("Qty") = 0
                                         packDt.AcceptChanges()
@@ -810,7 +810,7 @@ Partial Class IP_IpPackageBilling
 
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
-                        iCtr = dt.Rows(i)("Qty")
+                        iQty = dt.Rows(i)("Qty")
                         dr = Billdt.NewRow
                         dr("Slno") = iSlno + 1
                         dr("BillDate") = dt.Rows(i)("Billdate")
@@ -843,18 +843,18 @@ Partial Class IP_IpPackageBilling
                                 ' matches.
                                 If bIsIncludeProc = True Then
                                     If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty > 0 Then
-                                        If (iCtr > iPackQty) Then
-                                            dr("Qty") = iCtr
+                                        If (iQty > iPackQty) Then
+                                            dr("Qty") = iQty
                                             packDt.Rows(s)("Qty") = 0
-                                            iCtr = iCtr - iPackQty
+                                            iQty = iQty - iPackQty
                                             packDt.AcceptChanges()
                                             bIsSplit = True
-                                        ElseIf (iPackQty > iCtr) Then
-                                            dr("Qty") = iCtr
-                                            packDt.Rows(s)("Qty") = iPackQty - iCtr
+                                        ElseIf (iPackQty > iQty) Then
+                                            dr("Qty") = iQty
+                                            packDt.Rows(s)("Qty") = iPackQty - iQty
                                             packDt.AcceptChanges()
                                         Else
-                                            dr("Qty") = iCtr
+                                            dr("Qty") = iQty
                                             packDt.Rows(s)("Qty") = 0
                                             packDt.AcceptChanges()
                                         End If
@@ -863,18 +863,18 @@ Partial Class IP_IpPackageBilling
                                     End If
                                 Else
                                     If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty >= 0 Then
-                                        If (iCtr > iPackQty) Then
-                                            dr("Qty") = iCtr
+                                        If (iQty > iPackQty) Then
+                                            dr("Qty") = iQty
                                             packDt.Rows(s)("Qty") = 0
-                                            iCtr = iCtr - iPackQty
+                                            iQty = iQty - iPackQty
                                             packDt.AcceptChanges()
                                             bIsSplit = True
-                                        ElseIf (iPackQty > iCtr) Then
-                                            dr("Qty") = iCtr
-                                            packDt.Rows(s)("Qty") = iPackQty - iCtr
+                                        ElseIf (iPackQty > iQty) Then
+                                            dr("Qty") = iQty
+                                            packDt.Rows(s)("Qty") = iPackQty - iQty
                                             packDt.AcceptChanges()
                                         Else
-                                            dr("Qty") = iCtr
+                                            dr("Qty") = iQty
                                             packDt.Rows(s)("Qty") = 0
                                             packDt.AcceptChanges()
                                         End If
@@ -887,7 +887,7 @@ Partial Class IP_IpPackageBilling
                         End If
                         ' Rows that matched set Qty above; all others show the billed quantity.
                         If bIsInclude = False Then
-                            dr("Qty") = iCtr
+                            dr("Qty") = iQty
                         End If
 
                         dr("Gross") = FormatNumber(Val(dr("Qty")) * dBillRate, decCount, , , TriState.False)
@@ -989,7 +989,7 @@ Partial Class IP_IpPackageBilling
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
                         dr = Phbdt.NewRow
-                        iCtr = Val(dt.Rows(i)("Qty"))
+                        iQty = Val(dt.Rows(i)("Qty"))
                         dr("Slno") = iSlno + 1
                         dr("BillDate") = dt.Rows(i)("Billdate")
                         dr("BillNo") = dt.Rows(i)("Billno")
@@ -1025,15 +1025,15 @@ Partial Class IP_IpPackageBilling
                                 ' With them excluded, a row whose quantity is already 0 still matches.
                                 If (packDt.Rows(s)("Pd_Code") = dt.Rows(i)("Itemcode")) And dBillDate >= pkStartdt And dBillDate <= pkEnddt And iPackQty >= IIf(bIsIncludeMed, 1, 0) Then
 
-                                    If (iCtr > iPackQty) Then
+                                    If (iQty > iPackQty) Then
 
                                         packDt.Rows(s)("Qty") = 0
-                                        iCtr = iCtr - iPackQty
+                                        iQty = iQty - iPackQty
                                         packDt.AcceptChanges()
                                         bIsSplit = True
-                                    ElseIf (iPackQty > iCtr) Then
+                                    ElseIf (iPackQty > iQty) Then
 
-                                        packDt.Rows(s)("Qty") = iPackQty - iCtr
+                                        packDt.Rows(s)("Qty") = iPackQty - iQty
                                         packDt.AcceptChanges()
                                     Else
 
@@ -1132,7 +1132,7 @@ Partial Class IP_IpPackageBilling
 
                 If dt.Rows.Count > 0 Then
                     For i = 0 To dt.Rows.Count - 1
-                        iCtr = 1
+                        iQty = 1
                         Do
                             dr = Surdt.NewRow
                             ' Visit and surgery rows are numbered from the source index, not from
