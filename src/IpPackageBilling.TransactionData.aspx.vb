@@ -149,7 +149,8 @@ Partial Class IP_IpPackageBilling
                 roomdt.Columns.Add("Rmc_Packagemode")
                 roomdt.Columns.Add("Rmc_Split")
 
-                ' dtAdmission and dtToday are used only for the same-day minimum-charge test further down.
+                ' dtAdmission and dtToday are used only for the same-day
+                ' minimum-charge test further down.
                 _genFun.ConvertToDate(txtAdmissionDate.Value, dtAdmission, "dd/MM/yyyy")
                 _genFun.ConvertToDate(Date.Now.Date, dtToday, "dd/MM/yyyy")
                 dt = dBilBllObj.GetPatientRoomRentDetails("", "", hidIpno.Value, Session("HoCode").ToString, Date.Now.Date, "")
@@ -165,7 +166,8 @@ Partial Class IP_IpPackageBilling
                         partdiscount = 0
                         ' Each pass adds one display row. A pass that uses up the allowed days on
                         ' a longer stay sets bIsSplit, and the loop runs again to add a row for
-                        ' the remaining days. iDaysLeft carries the days still to place between passes.
+                        ' the remaining days. iDaysLeft carries the days still to place between
+                        ' passes.
                         Do
                             dr = roomdt.NewRow
                             partdiscount = 0
